@@ -16,11 +16,11 @@ Partial Public Class GOPRI
         ' The graph bitmaps are looked up in the current working directory, not the program
         ' folder, so a changed working directory changes where MD2 to MD4 are found.
         filename = System.IO.Directory.GetCurrentDirectory() '(捜したいパス)
-        pathString = filename & "\MD2.BMP" '(捜したいファイル名)
+        pathString = System.IO.Path.Combine(filename, "MD2.BMP") '(捜したいファイル名)
         GRAPPATH1 = pathString
-        pathString = filename & "\MD3.BMP" '(捜したいファイル名)
+        pathString = System.IO.Path.Combine(filename, "MD3.BMP") '(捜したいファイル名)
         GRAPPATH2 = pathString
-        pathString = filename & "\MD4.BMP" '(捜したいファイル名)
+        pathString = System.IO.Path.Combine(filename, "MD4.BMP") '(捜したいファイル名)
         GRAPPATH3 = pathString
 
         'データファイルＯＰＥＮ

@@ -266,11 +266,11 @@ Partial Public Class GOPRI
                 ' contain a colon: with none, J2 is 0 and Left is called with a length of -1.
                 J2 = InStr(TAB(I), ":")
                 J3 = Len(TAB(I))
-                DAT1 = Right(TAB(I), J3 - J2)
+                DAT1 = Microsoft.VisualBasic.Right(TAB(I), J3 - J2)
 
                 ' Only the text before the first colon becomes the page number. Headings may
                 ' therefore contain colons of their own.
-                DAT2 = Left(TAB(I), J2 - 1)
+                DAT2 = Microsoft.VisualBasic.Left(TAB(I), J2 - 1)
 
                 ' The first character of the heading picks the indent level. "§" sections sit at
                 ' X5. "(n)" items are indented by LINE1 + LINE2. Numbered items like "1." are
