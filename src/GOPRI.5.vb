@@ -8,6 +8,7 @@ Partial Public Class GOPRI
     ''' number with no Case, leaves both the preview and BPNON as they were.
     ''' </summary>
     Private Sub PageSet()
+        RestorePrintController()
         ' Mode 3 covers pages 0 to 18. Mode 4 covers 0 to 20, because it slots two extra documents
         ' in at pages 7 and 8.
         If PageCount(4) = 3 Then

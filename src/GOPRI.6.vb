@@ -6,7 +6,7 @@ Partial Public Class GOPRI
     ''' one in Button1_Click, so a page printed alone is the same page as in a full run.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-
+        RestorePrintController()
 
         ' A layout value other than 3 or 4 matches neither branch, and the button then does
         ' nothing.
@@ -478,6 +478,7 @@ Partial Public Class GOPRI
     ''' three-part layout and 0 to 20 in the four-part layout.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        RestorePrintController()
 
         ' Page 0 is printed first and alone inside a Try, so it acts as the printer check. If it
         ' fails, the warning shows and no later page is printed.
@@ -601,4 +602,13 @@ Partial Public Class GOPRI
 
     End Sub
 
+    ''' <summary>
+    ''' Mono's preview leaves its own print controller on the document it has shown, so that
+    ''' document would print to the preview; this gives it a printer's controller again.
+    ''' </summary>
+    Private Sub RestorePrintController()
+        If TypeOf PrintPreviewControl1.Document.PrintController Is PrintControllerWithStatusDialog Then
+            PrintPreviewControl1.Document.PrintController = New Printing.StandardPrintController
+        End If
+    End Sub
 End Class
