@@ -31,6 +31,20 @@ Friend Module Helpers
     End Function
 
     ''' <summary>
+    ''' The documents that the preview shows for pages 0 to 18 (layout 3) or 0 to 20 (layout 4), each
+    ''' chosen in NumericUpDown1 and painted, as a user pages through them.
+    ''' </summary>
+    Function PageDocuments(ByVal frm As GOPRI) As List(Of PrintDocument)
+        Dim docs As New List(Of PrintDocument)
+        For page As Integer = If(PageCount(4) = 3, 18, 20) To 0 Step -1
+            frm.NumericUpDown1.Value = page
+            Application.DoEvents()
+            docs.Insert(0, frm.PrintPreviewControl1.Document)
+        Next
+        Return docs
+    End Function
+
+    ''' <summary>
     ''' The page that a document draws, as PNG bytes.
     ''' </summary>
     Function PageImage(ByVal doc As PrintDocument) As Byte()
