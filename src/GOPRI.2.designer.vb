@@ -608,6 +608,10 @@ Partial Class GOPRI
         Me.LabelA1.Text = "X"
         Me.LabelA1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
+        'Timer1
+        '
+        Me.Timer1.Enabled = True
+        '
         'DateTimePickerA
         '
         Me.DateTimePickerA.Anchor = System.Windows.Forms.AnchorStyles.Bottom

@@ -48,6 +48,11 @@ Public Class ReportTests
     <Fact>
     Public Sub CheckedStampsAreDrawn()
         Using frm As GOPRI = OpenReport()
+            Dim waitUntil As Date = Now.AddSeconds(2)
+            Do While frm.DateTimePickerA.Value <> Today AndAlso Now < waitUntil
+                Application.DoEvents()
+            Loop
+            Assert.Equal(Today, frm.DateTimePickerA.Value)
             Dim page As Byte() = PageImage(frm.PrintDocument1)
             For Each stamp In {(frm.CheckBoxA, frm.ButtonA), (frm.CheckBoxB, frm.ButtonB), (frm.CheckBoxC, frm.ButtonC)}
                 stamp.Item1.Checked = True
