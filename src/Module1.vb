@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Variables shared by the forms, and the start. The types of what FileGet and FilePut read and
-''' write fix the data file's layout: every numeric record is a Double, and records 1 and 2 are
-''' strings.
+''' write fix the data file's layout: records 1 and 2 are strings, LINEX and LINEY Singles (the
+''' drawing calls take no Double) and every other numeric record a Double.
 ''' </summary>
 Module Module1
     Public savefile As String
