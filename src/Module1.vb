@@ -30,6 +30,11 @@ Module Module1
     ''' </summary>
     Sub Main(ByVal args() As String)
         savefile = args(0)
+        ' Form4 labels the units from D(1) as already held, so record 4 is read before it opens.
+        filenum = FreeFile()
+        FileOpen(filenum, savefile, OpenMode.Random)
+        FileGet(filenum, D(1), 4)
+        FileClose(filenum)
         Dim frm4 As New Form4
         frm4.ShowDialog()
         Application.Run(New GOPRI)
