@@ -9,6 +9,10 @@ Partial Public Class GOPRI
     ''' </summary>
     Private Sub PageSet()
         RestorePrintController()
+        ' Mono's FontDialog disposes the font it replaces, so the stamps take the dialogs' fonts again.
+        FONTA = FontDialogA.Font
+        FONTB = FontDialogB.Font
+        FONTC = FontDialogC.Font
         ' Mode 3 covers pages 0 to 18. Mode 4 covers 0 to 20, because it slots two extra documents
         ' in at pages 7 and 8.
         If PageCount(4) = 3 Then

@@ -65,6 +65,27 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub AStampFontPickedWithItsButtonDrawsOnTheShownPage()
+        Using frm As GOPRI = OpenReport(), timer As New Timer With {.Interval = 50}
+            Dim hidden = Function(owner As Type, name As String) owner.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm.FontDialogA)
+            frm.CheckBoxA.Checked = True
+            Dim before As Byte() = PageImage(frm.PrintDocument26)
+            AddHandler timer.Tick,
+                Sub()
+                    If CType(hidden(GetType(CommonDialog), "form"), Form).Visible Then
+                        Dim sizes = CType(hidden(GetType(FontDialog), "fontsizeListBox"), ListBox)
+                        sizes.SelectedIndex = sizes.Items.Count - 1
+                        CType(hidden(GetType(FontDialog), "okButton"), Button).PerformClick()
+                    End If
+                End Sub
+            timer.Start()
+            Assert.Empty(Answering(AddressOf frm.ButtonFA.PerformClick))
+            Assert.Same(frm.PrintDocument26, frm.PrintPreviewControl1.Document)
+            Assert.NotEqual(before, PageImage(frm.PrintDocument26))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheFooterNameReachesRecord2AndComesBackOnTheNextOpen()
         Using frm As GOPRI = OpenReport()
             frm.CheckBoxC.Checked = True
