@@ -89,17 +89,17 @@ Public Class ReportTests
     Public Sub TheFooterNameReachesRecord2AndComesBackOnTheNextOpen()
         Using frm As GOPRI = OpenReport()
             frm.CheckBoxC.Checked = True
-            frm.TextBoxC.Text = "Footer Co."
+            frm.TextBoxC.Text = "株式会社テスト"
             frm.ButtonC.PerformClick()
         End Using
         Dim name As String = ""
         FileOpen(1, savefile, OpenMode.Random)
         FileGet(1, name, 2)
         FileClose(1)
-        Assert.Equal("Footer Co.", name)
+        Assert.Equal("株式会社テスト", name)
         Using frm As New GOPRI
             frm.Show()
-            Assert.Equal("Footer Co.", frm.TextBoxC.Text)
+            Assert.Equal("株式会社テスト", frm.TextBoxC.Text)
         End Using
     End Sub
 
