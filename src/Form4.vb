@@ -10,6 +10,7 @@ Public Class Form4
             Dim frm2 = New Form2
             If FFORM2 = "OLD" Then
                 Call TextBoxCls()
+                FileClose(filenum)
                 Exit Sub
             End If
         End If
@@ -89,38 +90,45 @@ Public Class Form4
         filenum = FreeFile()
         FileOpen(filenum, savefile, OpenMode.Random)
         ' Every field is copied into D before any check runs. An aborted save therefore still
-        ' leaves the edited values in D in memory, though nothing reaches the file.
-        D(131) = TextBox301.Text
-        D(132) = TextBox302.Text
-        D(134) = TextBox303.Text
-        D(135) = TextBox304.Text
-        D(137) = TextBox305.Text
-        D(138) = TextBox306.Text
-        D(140) = TextBox307.Text
+        ' leaves the edited values in D in memory, though nothing reaches the file. A field that is
+        ' empty or not a number stops the save at once, with a message.
+        Try
+            D(131) = TextBox301.Text
+            D(132) = TextBox302.Text
+            D(134) = TextBox303.Text
+            D(135) = TextBox304.Text
+            D(137) = TextBox305.Text
+            D(138) = TextBox306.Text
+            D(140) = TextBox307.Text
 
-        D(141) = TextBox1.Text
-        D(142) = TextBox308.Text
-        D(143) = TextBox309.Text
-        D(160) = TextBox11.Text
+            D(141) = TextBox1.Text
+            D(142) = TextBox308.Text
+            D(143) = TextBox309.Text
+            D(160) = TextBox11.Text
 
-        D(144) = TextBox310.Text
-        D(145) = TextBox311.Text
-        D(146) = TextBox312.Text
-        D(147) = TextBox313.Text
-        D(148) = TextBox314.Text
-        D(149) = TextBox315.Text
-        D(150) = TextBox316.Text
+            D(144) = TextBox310.Text
+            D(145) = TextBox311.Text
+            D(146) = TextBox312.Text
+            D(147) = TextBox313.Text
+            D(148) = TextBox314.Text
+            D(149) = TextBox315.Text
+            D(150) = TextBox316.Text
 
-        D(151) = TextBox2.Text
-        D(152) = TextBox3.Text
-        D(153) = TextBox4.Text
-        D(154) = TextBox5.Text
-        D(155) = TextBox6.Text
-        D(156) = TextBox7.Text
-        D(157) = TextBox8.Text
-        D(158) = TextBox9.Text
-        D(159) = TextBox10.Text
-        D(161) = TextBox12.Text
+            D(151) = TextBox2.Text
+            D(152) = TextBox3.Text
+            D(153) = TextBox4.Text
+            D(154) = TextBox5.Text
+            D(155) = TextBox6.Text
+            D(156) = TextBox7.Text
+            D(157) = TextBox8.Text
+            D(158) = TextBox9.Text
+            D(159) = TextBox10.Text
+            D(161) = TextBox12.Text
+        Catch ex As InvalidCastException
+            Msg = MsgBox("未入力または数値でない項目があります", MsgBoxStyle.OkOnly, "データ入力ミス")
+            FileClose(filenum)
+            Exit Sub
+        End Try
 
         ' With no item selected, SelectedIndex is -1, so the code stored here is 0, which the 1..6
         ' checks below reject.
@@ -679,10 +687,10 @@ Public Class Form4
             ' This mirrors the load mapping: D(I) goes to record I+3, covering records 133..182.
             J = 133
             For I = 130 To 179
-                FilePut(1, D(I), J)
+                FilePut(filenum, D(I), J)
                 J = J + 1
             Next
-            FilePut(1, KYODO, 50)
+            FilePut(filenum, KYODO, 50)
             FileClose(filenum)
             ' This marks the form as saved, so the next Load reads from the file instead of taking
             ' the blank-start path.

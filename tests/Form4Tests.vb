@@ -15,6 +15,15 @@ Public Class Form4Tests
             Assert.Equal({1, 0, 3, 3}, {frm.CheckedListBox1.SelectedIndex, frm.CheckedListBox2.SelectedIndex, frm.CheckedListBox3.SelectedIndex, frm.CheckedListBox4.SelectedIndex})
             Assert.True(frm.RadioButton1.Checked)
         End Using
+        FFORM4 = Nothing : FFORM2 = "OLD"
+        Try
+            Using blank As Form4 = OpenForm4()
+                Assert.Equal("", blank.TextBox301.Text)
+                Assert.NotEmpty(IO.File.ReadAllBytes(savefile))
+            End Using
+        Finally
+            FFORM2 = Nothing
+        End Try
     End Sub
 
     <Fact>
@@ -74,6 +83,8 @@ Public Class Form4Tests
         Dim frm As Form4 = OpenForm4()
         Answering(AddressOf frm.Button302.PerformClick, DialogResult.Yes)
         Assert.Equal({"", -1}, {frm.TextBox301.Text, frm.CheckedListBox1.SelectedIndex})
+        Assert.Equal({"未入力または数値でない項目があります"}, Answering(AddressOf frm.Button301.PerformClick, DialogResult.OK))
+        Assert.Equal(before, IO.File.ReadAllBytes(savefile))
         Assert.Equal({"データ再入力"}, Answering(AddressOf frm.Button302.PerformClick, DialogResult.No))
         Assert.True(frm.IsDisposed)
         Assert.Equal(before, IO.File.ReadAllBytes(savefile))
