@@ -98,6 +98,7 @@ Partial Public Class GOPRI
             End If
             .DrawString(DAT1, FONTAP, Brushes.Black, LINEX(36) + 5, LINEY(36) - 15)
         End With
+        PEN1.Dispose()
     End Sub
 
     ''' <summary>
@@ -121,6 +122,7 @@ Partial Public Class GOPRI
             ' The sketch's top edge follows the current row J.
             .DrawImage(GRAP1, 210, J)
         End With
+        GRAP1.Dispose()
     End Sub
 
     ''' <summary>
@@ -188,10 +190,10 @@ Partial Public Class GOPRI
                 .DrawLine(Pens.Black, VIEWX(I), 268, VIEWX(I), 588)
             Next
 
-            .DrawString("項　　　　　　　　 目", FONTAP, Brushes.Black, (LINEX(1) + LINEX(2)) / 2, 276, stringFormat01)
-            .DrawString("記号", FONTAP, Brushes.Black, (LINEX(2) + LINEX(3)) / 2, 276, stringFormat01)
-            .DrawString("単位", FONTAP, Brushes.Black, (LINEX(3) + LINEX(4)) / 2, 276, stringFormat01)
-            .DrawString("数　 　 値", FONTAP, Brushes.Black, (LINEX(4) + LINEX(5)) / 2, 276, stringFormat01)
+            .DrawString("項　　　　　　　　 目", FONTAP, Brushes.Black, (VIEWX(1) + VIEWX(2)) / 2, 276, stringFormat01)
+            .DrawString("記号", FONTAP, Brushes.Black, (VIEWX(2) + VIEWX(3)) / 2, 276, stringFormat01)
+            .DrawString("単位", FONTAP, Brushes.Black, (VIEWX(3) + VIEWX(4)) / 2, 276, stringFormat01)
+            .DrawString("数　 　 値", FONTAP, Brushes.Black, (VIEWX(4) + VIEWX(5)) / 2, 276, stringFormat01)
             Select Case D(0)
                 Case 1
                     .DrawString("***　丸太積み土留工の設計計算　***", FONTSP, Brushes.Black, 100, 100)
@@ -204,7 +206,6 @@ Partial Public Class GOPRI
                     .DrawString("　　  　形　　式：丸太積み土留工", FONTAP, Brushes.Black, 116, 332)
                     J = 348
                     ' The species block starts at this J and each line steps down 24.
-                    J = 648
 
                     ' WOODNO is shared by the three members, so each Wood call must come right
                     ' after its own assignment and before its DrawString.
@@ -245,6 +246,7 @@ Partial Public Class GOPRI
                     J = 316
             End Select
         End With
+        PEN1.Dispose()
     End Sub
 
     Private Sub DOATU(ByVal DA As Graphics)
@@ -336,6 +338,7 @@ Partial Public Class GOPRI
             End If
 
         End With
+        PEN1.Dispose()
     End Sub
 
 End Class

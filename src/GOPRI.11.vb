@@ -79,6 +79,7 @@ Partial Public Class GOPRI
         GD.DrawString(DAT2, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 30)
         ' This only drops the local reference. The caller still owns the Graphics passed in.
         GD = Nothing
+        PENA.Dispose()
     End Sub
     '===============================================================
     Private Sub SDOATU(ByVal SDA As Graphics)
@@ -147,6 +148,8 @@ Partial Public Class GOPRI
         SD.DrawString(DAT1, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 15)
         SD.DrawString(DAT2, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 30)
         SD = Nothing
+        PENA.Dispose()
+        BRU.Dispose()
     End Sub
     '===============================================================
     Private Sub ZAHYOU(ByVal ZA As Graphics)
@@ -160,6 +163,7 @@ Partial Public Class GOPRI
         ZAG.DrawString("X", FONTAP, Brushes.Black, LINEX(17) + 40, LINEY(3) + 8)
         ZAG.DrawString("Y", FONTAP, Brushes.Black, LINEX(3) - 12, LINEY(17) - 28)
         ZAG = Nothing
+        Pena.Dispose()
     End Sub
     '===============================================================
     Private Sub ANTEI(ByVal AN As Graphics)
@@ -218,5 +222,6 @@ Partial Public Class GOPRI
         ANG.DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
         ANG = Nothing
 
+        PENA.Dispose()
     End Sub
 End Class

@@ -61,6 +61,7 @@ Partial Public Class GOPRI
             .DrawString("E", FONTAP, Brushes.Black, LINEX(18) - 4, LINEY(18) - 16)
             .DrawString("F", FONTAP, Brushes.Black, LINEX(11) - 4, LINEY(11) - 16)
         End With
+        pn.Dispose()
     End Sub
 
     ''' <summary>
@@ -126,6 +127,8 @@ Partial Public Class GOPRI
             .DrawString("F", FONTAP, Brushes.Black, CInt(LINEX(11)), LINEY(11) - 18)
 
         End With
+        pn.Dispose()
+        hb.Dispose()
     End Sub
 
     ''' <summary>
@@ -210,6 +213,8 @@ Partial Public Class GOPRI
             .DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
         End With
 
+        n.Dispose()
+        pn.Dispose()
     End Sub
 
 End Class

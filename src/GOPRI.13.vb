@@ -81,6 +81,7 @@ Partial Public Class GOPRI
             Dim PendParent As New Pen(Color.Black)
             PendParent.DashStyle = Drawing2D.DashStyle.DashDot
             .DrawLine(PendParent, LINEX(9), LINEY(9), LINEX(10), LINEY(10))
+            PendParent.Dispose()
         End With
         With SAN
 
@@ -167,6 +168,7 @@ Partial Public Class GOPRI
             ' px whatever the value.
             TBNO = "B = " + Format(C(49), "##0.000") + " m"
             SAN.DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
+            Pen1.Dispose()
         End With
 
     End Sub
@@ -227,6 +229,7 @@ Partial Public Class GOPRI
             PendParent.DashStyle = Drawing2D.DashStyle.DashDot
             .DrawLine(PendParent, LINEX(9), LINEY(9), LINEX(10), LINEY(10))
 
+            PendParent.Dispose()
         End With
 
 
@@ -289,6 +292,7 @@ Partial Public Class GOPRI
             TEN.DrawString("e", FONTAP, Brushes.Black, (LINEX(11) + LINEX(12)) / 2, LINEY(12) - 16, stringFormat01)
             TBNO = "B = " + Format(C(49), "##0.000") + " m"
             TEN.DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
+            Pen1.Dispose()
         End With
 
     End Sub

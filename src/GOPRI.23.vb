@@ -134,7 +134,7 @@ Partial Public Class GOPRI
             If c(47) < 1 Then
                 .DrawString("* 滑動に対する安全率が不足しています。", FONTAP, Brushes.Black, X5, Y5)
                 Y5 = Y5 + 32
-            ElseIf c(47) > 1 And c(47) < 1.5 Then
+            ElseIf c(47) >= 1 And c(47) < 1.5 Then
                 If d(0) = 1 Then
                     .DrawString("* 滑動に対する安全率が不足していますが、底面の傾斜及び杭により十分安定", FONTAP, Brushes.Black, X5, Y5)
                     .DrawString("   していると思われます。", FONTAP, Brushes.Black, X5, Y5 + 20)
@@ -187,7 +187,7 @@ Partial Public Class GOPRI
             .DrawString("：基礎底面に作用する水平荷重（" & BSE1 & "）", FONTAP, Brushes.Black, X5 + 58, Y5 + 304)
 
             .DrawString("Ｆs", FONTAP, Brushes.Black, X5 + 55, Y5 + 324, stringFormat02)
-            .DrawString("：安全率", FONTAP, Brushes.Black, X5 + 55, Y5 + 324)
+            .DrawString("：安全率", FONTAP, Brushes.Black, X5 + 58, Y5 + 324)
 
 
         End With

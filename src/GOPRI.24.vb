@@ -249,7 +249,7 @@ Partial Public Class GOPRI
             .DrawString("：基礎底面における最大地盤反力度（" + BSE2 + "  ）", FONTAP, Brushes.Black, X5 + 58, Y5 + 80)
             ' LINE1 is measured on the qmax text and reused for the qmin superscript. This only
             ' works because both labels have the same length.
-            LINE1 = .MeasureString("：基礎底面における最大地盤反力度（" + BSE2 + "  ）", FONTAP).Width
+            LINE1 = .MeasureString("：基礎底面における最大地盤反力度（" + BSE2, FONTAP).Width
             .DrawString("2", FONTMP, Brushes.Black, X5 + 55 + LINE1, Y5 + 78)
             If C(51) = 1 Then
                 .DrawString("qmin", FONTAP, Brushes.Black, X5 + 55, Y5 + 100, stringFormat02)

@@ -200,7 +200,7 @@ Partial Public Class GOPRI
         sizF = g.MeasureString("1/6 × " & PR(152) & " × " & PR(145), FONTAP)
         LINE3 = sizF.Width
         sizF = g.MeasureString("1/6 × " & PR(152) & " × " & PR(145) _
-                                & "  × 1/4 × " & PR(325), FONTAP)
+                                & "   × 1/4 × " & PR(325), FONTAP)
         LINE4 = sizF.Width
         sizF = g.MeasureString("× ( 3 － " & PR(325) & " × " & PTEXT(64) _
                                & " ) × " & PTEXT(65), FONTAP)

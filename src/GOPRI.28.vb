@@ -73,6 +73,7 @@ Partial Public Class GOPRI
 		For I = 101 To 120
 			PTEXT(I) = ""
 		Next
+		J1 = 0
 		For I = 1 To C(70)
 			If D(157) * I > C(78) / 2 Then Exit For
 			L1 = C(78) / 2 - D(157) * (I - 1)

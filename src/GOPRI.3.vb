@@ -492,7 +492,7 @@ Partial Public Class GOPRI
                             Case "XX/TT" '''''''''''''''''''''''''''''''''''''''''''''''''
 
                                 ' "XX/TT" joins BPNON and BPNOM around a slash.
-                                BPNN = CStr(BPNON) & " / " & CStr(BPNOM)
+                                BPNN = CStr(BPNON) & "/" & CStr(BPNOM)
 
                         End Select
 

@@ -205,6 +205,7 @@ Partial Public Class GOPRI
 
         End With
 
+        SEN.Dispose()
     End Sub
 
 
@@ -425,5 +426,6 @@ Partial Public Class GOPRI
 
         End With
 
+        CL.Dispose()
     End Sub
 End Class

@@ -113,6 +113,7 @@ Partial Public Class GOPRI
         GR_LINE.DrawString("D'", FONTAP, Drawing.Brushes.Black, LINEX(15) - 16, LINEY(15) - 16)
         ' Only the local reference is cleared. The surface belongs to the caller and stays open.
         GR_LINE = Nothing
+        PENRE.Dispose()
     End Sub
 
     '===============
@@ -126,7 +127,7 @@ Partial Public Class GOPRI
         L2 = 1.0#
         L3 = 1.5
         'B点
-        LINEX(24) = PLANX1 + (Math.Abs(X(24)) + 0.0#) * SSCALE
+        LINEX(24) = PLANX1 + (Math.Abs(X(21)) + 0.0#) * SSCALE
         ' Y values are added here, so negative ones lie above B. The origin is moved down by
         ' |Y(23)| to keep A inside the plan area.
         LINEY(24) = PLANY1 + (Math.Abs(Y(23)) + 0.0#) * SSCALE
@@ -208,6 +209,7 @@ Partial Public Class GOPRI
         ' cleared as well.
         GR_LINE.ResetTransform()
         GR_LINE = Nothing
+        PENRE.Dispose()
     End Sub
 
     '=================
@@ -227,9 +229,8 @@ Partial Public Class GOPRI
         LINEX(41) = LINEX(40) + (X(31) * SSCALE)
         LINEY(41) = LINEY(40) + (Y(31) * SSCALE)
         For I = 32 To 37
-            ' The 0.1 is added back into the shared Y(32) to Y(37), not into a local copy. Each
-            ' call raises those points again, so a second call draws the beam 0.2 above its first
-            ' position.
+            ' The 0.1 is added into the shared Y(32) to Y(37) for points 42 to 47 only, and taken
+            ' off again below, so every call draws the beam in the same place.
             Y(I) = Y(I) + 0.1  '上げ座標の上図と一致
         Next
         'ｄ−５
@@ -249,6 +250,9 @@ Partial Public Class GOPRI
         LINEY(46) = LINEY(40) + (Y(36) * SSCALE)
         LINEX(47) = LINEX(40) + (X(37) * SSCALE)
         LINEY(47) = LINEY(40) + (Y(37) * SSCALE)
+        For I = 32 To 37
+            Y(I) = Y(I) - 0.1
+        Next
         'ｐ１〜６
         J = 48 'リスト番号
         ' A C(70) of zero or less draws no loads. The first load is labelled P0.
@@ -320,6 +324,7 @@ Partial Public Class GOPRI
         GR_LINE.DrawString(TBNO, FONTAP, Drawing.Brushes.Black, (LINEX(44) + LINEX(45)) / 2, LINEY(44) - 16, stringFormat01)
 
         GR_LINE = Nothing
+        PENRE.Dispose()
     End Sub
 
 End Class

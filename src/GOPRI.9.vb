@@ -81,6 +81,7 @@ Partial Public Class GOPRI
         HAS.ResetTransform()
 
         HAS = Nothing
+        PEN1.Dispose()
     End Sub
     '***************************************************************************************
     '*       MOKUZAI PLAN
@@ -209,5 +210,6 @@ Partial Public Class GOPRI
         MO.DrawString(DAT2, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 30)
 
         MO = Nothing
+        PEN1.Dispose()
     End Sub
 End Class

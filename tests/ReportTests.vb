@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 
 Public Class ReportTests
     <Fact>
-    Public Sub EveryPageOfBothLayoutsDraws()
+    Public Sub EveryPageOfBothLayoutsDrawsTheSameEachTime()
         For Each layout As Integer In {3, 4}
             Using frm As GOPRI = OpenReport(layout)
                 Assert.Equal(layout, PageCount(4))
@@ -10,7 +10,7 @@ Public Class ReportTests
                 Assert.Empty(Answering(Sub() docs = PageDocuments(frm)))
                 Assert.Equal(If(layout = 3, 19, 21), docs.Distinct().Count())
                 For Each doc As PrintDocument In docs
-                    PageImage(doc)
+                    Assert.Equal(PageImage(doc), PageImage(doc))
                 Next
             End Using
         Next
