@@ -161,10 +161,9 @@ Public Class Form4
         ' behaves the same way.
         If D(131) > 10 Then
             Msg = MsgBox("柱木長さが10m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            ' MsgBox returns 6 for Yes and 7 for No. Yes means the user wants to change the value,
-            ' so the save is abandoned. No keeps the out-of-range value and the remaining checks
-            ' continue.
-            If Msg = 6 Then
+            ' Yes means the user wants to change the value, so the save is abandoned. No keeps the
+            ' out-of-range value and the remaining checks continue.
+            If Msg = vbYes Then
                 MsgBox("変更する", , "柱木長さの可否")
                 TextBox301.Focus()
                 FileClose(filenum)
@@ -180,7 +179,7 @@ Public Class Form4
         End If
         If D(132) > 1 Then
             Msg = MsgBox("柱木末口径が1m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "柱木末口径の可否")
                 TextBox302.Focus()
                 FileClose(filenum)
@@ -202,7 +201,7 @@ Public Class Form4
         End If
         If D(134) > 10 Then
             Msg = MsgBox("貫木長が10m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "貫木長の可否")
                 TextBox303.Focus()
                 FileClose(filenum)
@@ -218,7 +217,7 @@ Public Class Form4
         End If
         If D(135) > 1 Then
             Msg = MsgBox("貫木末口径が1m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "貫木末口径の可否")
                 TextBox304.Focus()
                 FileClose(filenum)
@@ -250,7 +249,7 @@ Public Class Form4
         End If
         If D(137) > 10 Then
             Msg = MsgBox("敷成木長が10m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "敷成木長の可否")
                 TextBox305.Focus()
                 FileClose(filenum)
@@ -281,7 +280,7 @@ Public Class Form4
         End If
         If D(138) > 1 Then
             Msg = MsgBox("敷成木末口径が1m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "敷成木末口径の可否")
                 TextBox306.Focus()
                 FileClose(filenum)
@@ -313,7 +312,7 @@ Public Class Form4
         End If
         If D(140) > 10 Then
             Msg = MsgBox("立成木長が10m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "立成木長の可否")
                 TextBox307.Focus()
                 FileClose(filenum)
@@ -343,7 +342,7 @@ Public Class Form4
         End If
         If D(141) > 1 Then
             Msg = MsgBox("立成木末口径が1m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "立成木末口径の可否")
                 TextBox1.Focus()
                 FileClose(filenum)
@@ -358,7 +357,7 @@ Public Class Form4
         End If
         If D(142) > 10 Then
             Msg = MsgBox("枠の高さが10m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "枠の高さの可否")
                 TextBox308.Focus()
                 FileClose(filenum)
@@ -374,7 +373,7 @@ Public Class Form4
         End If
         If D(143) > 10 Then
             Msg = MsgBox("枠の奥行きが10m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "枠の奥行きの可否")
                 TextBox309.Focus()
                 FileClose(filenum)
@@ -390,7 +389,7 @@ Public Class Form4
         End If
         If D(160) > 10 Then
             Msg = MsgBox("枠の幅が10m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "枠の幅の可否")
                 TextBox11.Focus()
                 FileClose(filenum)
@@ -424,7 +423,7 @@ Public Class Form4
         ' fire.
         If D(1) = 1 And D(144) > 10 Then
             Msg = MsgBox("背面土の単重が10tf/m3以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "背面土の単重の可否")
                 TextBox310.Focus()
                 FileClose(filenum)
@@ -433,7 +432,7 @@ Public Class Form4
         End If
         If D(1) = 2 And D(144) > 100 Then
             Msg = MsgBox("背面土の単重が100kN/m3以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "背面土の単重の可否")
                 TextBox310.Focus()
                 FileClose(filenum)
@@ -451,7 +450,7 @@ Public Class Form4
 
         If D(145) > 45 Then
             Msg = MsgBox("背面土の内部摩擦角が45°以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "背面土の内部摩擦角の可否")
                 TextBox311.Focus()
                 FileClose(filenum)
@@ -467,7 +466,7 @@ Public Class Form4
         End If
         If D(1) = 1 And D(146) > 100 Then
             Msg = MsgBox("背面土の粘着力が100tf/m2以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "背面土の粘着力の可否")
                 TextBox312.Focus()
                 FileClose(filenum)
@@ -476,7 +475,7 @@ Public Class Form4
         End If
         If D(1) = 2 And D(146) > 1000 Then
             Msg = MsgBox("背面土の粘着力が1,000kN/m2以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "背面土の粘着力の可否")
                 TextBox312.Focus()
                 FileClose(filenum)
@@ -488,7 +487,7 @@ Public Class Form4
         ' the value.
         If D(147) < 0 Then
             Msg = MsgBox("背面盛土の傾斜角が負値です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "背面盛土の傾斜角の可否")
                 TextBox313.Focus()
                 FileClose(filenum)
@@ -497,7 +496,7 @@ Public Class Form4
         End If
         If D(147) > 45 Then
             Msg = MsgBox("背面盛土の傾斜角が45°以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "背面盛土の傾斜角の可否")
                 TextBox313.Focus()
                 FileClose(filenum)
@@ -513,7 +512,7 @@ Public Class Form4
         End If
         If D(152) > 10 Then
             Msg = MsgBox("背面土の法尻位置が10m以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "背面土の法尻位置の可否")
                 TextBox3.Focus()
                 FileClose(filenum)
@@ -534,7 +533,7 @@ Public Class Form4
         ' any message.
         If D(1) = 1 And D(153) > 10 Then
             Msg = MsgBox("地表面載荷荷重が10tf/m2以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "地表面載荷荷重の可否")
                 TextBox4.Focus()
                 FileClose(filenum)
@@ -543,7 +542,7 @@ Public Class Form4
         End If
         If D(1) = 2 And D(153) > 100 Then
             Msg = MsgBox("地表面載荷荷重が100kN/m2以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "地表面載荷荷重の可否")
                 TextBox4.Focus()
                 FileClose(filenum)
@@ -559,7 +558,7 @@ Public Class Form4
         End If
         If D(1) = 1 And D(149) > 10 Then
             Msg = MsgBox("中詰石の単重が10tf/m3以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "中詰石の単重の可否")
                 TextBox315.Focus()
                 FileClose(filenum)
@@ -568,7 +567,7 @@ Public Class Form4
         End If
         If D(1) = 2 And D(149) > 100 Then
             Msg = MsgBox("中詰石の単重が100kN/m3以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "中詰石の単重の可否")
                 TextBox315.Focus()
                 FileClose(filenum)
@@ -585,7 +584,7 @@ Public Class Form4
 
         If D(150) > 45 Then
             Msg = MsgBox("中詰石の内部摩擦角が45°以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "中詰石の内部摩擦角の可否")
                 TextBox316.Focus()
                 FileClose(filenum)
@@ -601,7 +600,7 @@ Public Class Form4
         End If
         If D(159) > 1 Then
             Msg = MsgBox("中詰材の静止土圧係数が1.0以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "中詰材の静止土圧係数の可否")
                 TextBox10.Focus()
                 FileClose(filenum)
@@ -618,7 +617,7 @@ Public Class Form4
         ' A friction coefficient above 0.6 only warns and can be kept by answering No.
         If D(154) > 0.6 Then
             Msg = MsgBox("摩擦係数が0.6以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "摩擦係数の可否")
                 TextBox5.Focus()
                 FileClose(filenum)
@@ -634,7 +633,7 @@ Public Class Form4
         End If
         If D(1) = 1 And D(161) > 100 Then
             Msg = MsgBox("基礎地盤の粘着力が100tf/m2以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "基礎地盤の粘着力の可否")
                 TextBox12.Focus()
                 FileClose(filenum)
@@ -643,7 +642,7 @@ Public Class Form4
         End If
         If D(1) = 2 And D(161) > 1000 Then
             Msg = MsgBox("基礎地盤の粘着力が1,000kN/m2以上です？変更しますか！", MsgBoxStyle.YesNo, "データ入力ミス")
-            If Msg = 6 Then
+            If Msg = vbYes Then
                 MsgBox("変更する", , "基礎地盤の粘着力の可否")
                 TextBox12.Focus()
                 FileClose(filenum)
@@ -680,7 +679,7 @@ Public Class Form4
         Msg = MsgBox("入力終了ＯＫ", MsgBoxStyle.YesNo)
         ' Answering No to the final confirmation closes the file and clears the fields but keeps
         ' the form open. D still holds the entered values.
-        If Msg = 7 Then
+        If Msg = vbNo Then
             FileClose(filenum)
             Call TextBoxCls()
         Else
@@ -705,7 +704,7 @@ Public Class Form4
         ' No closes the file and the form without saving. Yes clears all fields and stays on the
         ' form, leaving D and the file untouched.
         Msg = MsgBox("データ再入力", MsgBoxStyle.YesNo, "データ入力")
-        If Msg = 7 Then
+        If Msg = vbNo Then
             FileClose(filenum)
             Me.Close()
         Else
