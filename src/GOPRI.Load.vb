@@ -186,8 +186,7 @@ Partial Public Class GOPRI
                 PR(384) = Format(C(84), "###,##0.0000")
                 PR(385) = Format(C(85), "###,##0.0000")
                 PR(370) = Format(C(70), "###,##0")
-                ' 6*11 is 66, so this covers C(66) to C(69) into PR(366) to PR(369).
-                For I = 6 * 11 To 6 * 11 + 3
+                For I = 66 To 69
                     PR(300 + I) = Format(C(I), "###,##0.00")
                 Next I
                 For I = 74 To 77

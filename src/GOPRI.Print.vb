@@ -25,12 +25,10 @@ Partial Public Class GOPRI
                         PrintDocument26.Print()
 
                     Catch When Err.Number = 482 'プリンターの問題
-                        ' Chr(13) & Chr(10) is a CR LF pair, which puts the error code and the
-                        ' printer warning on separate lines.
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
                 Case 1
@@ -40,10 +38,10 @@ Partial Public Class GOPRI
                         PrintDocument1.Print()
 
                     Catch When Err.Number = 482 'プリンターの問題
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -54,10 +52,10 @@ Partial Public Class GOPRI
                         PrintDocument23.Print()
 
                     Catch When Err.Number = 482 'プリンターの問題
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
 
                     End Try
@@ -70,7 +68,7 @@ Partial Public Class GOPRI
                         PrintDocument2.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -81,7 +79,7 @@ Partial Public Class GOPRI
                         PrintDocument3.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -93,7 +91,7 @@ Partial Public Class GOPRI
                         PrintDocument4.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -104,7 +102,7 @@ Partial Public Class GOPRI
                         PrintDocument5.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -114,7 +112,7 @@ Partial Public Class GOPRI
                         PrintDocument7.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -125,7 +123,7 @@ Partial Public Class GOPRI
                         PrintDocument8.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -136,7 +134,7 @@ Partial Public Class GOPRI
                         PrintDocument9.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -146,7 +144,7 @@ Partial Public Class GOPRI
                         PrintDocument10.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -158,7 +156,7 @@ Partial Public Class GOPRI
                         PrintDocument12.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -168,7 +166,7 @@ Partial Public Class GOPRI
                         PrintDocument13.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -178,7 +176,7 @@ Partial Public Class GOPRI
                         PrintDocument14.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -188,7 +186,7 @@ Partial Public Class GOPRI
                         PrintDocument15.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -199,7 +197,7 @@ Partial Public Class GOPRI
                         PrintDocument16.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -210,7 +208,7 @@ Partial Public Class GOPRI
                         PrintDocument17.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -221,7 +219,7 @@ Partial Public Class GOPRI
                         PrintDocument18.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -234,7 +232,7 @@ Partial Public Class GOPRI
                         PrintDocument19.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -255,10 +253,10 @@ Partial Public Class GOPRI
                         PrintDocument26.Print()
 
                     Catch When Err.Number = 482 'プリンターの問題
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -268,10 +266,10 @@ Partial Public Class GOPRI
                         PrintDocument1.Print()
 
                     Catch When Err.Number = 482 'プリンターの問題
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -281,10 +279,10 @@ Partial Public Class GOPRI
                         PrintDocument23.Print()
 
                     Catch When Err.Number = 482 'プリンターの問題
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
 
                     End Try
@@ -294,7 +292,7 @@ Partial Public Class GOPRI
                         PrintDocument2.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -304,7 +302,7 @@ Partial Public Class GOPRI
                         PrintDocument3.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -316,7 +314,7 @@ Partial Public Class GOPRI
                         PrintDocument4.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -327,7 +325,7 @@ Partial Public Class GOPRI
                         PrintDocument5.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -337,7 +335,7 @@ Partial Public Class GOPRI
                         PrintDocument11.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -347,7 +345,7 @@ Partial Public Class GOPRI
                         PrintDocument24.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -357,7 +355,7 @@ Partial Public Class GOPRI
                         PrintDocument7.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -367,7 +365,7 @@ Partial Public Class GOPRI
                         PrintDocument8.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -378,7 +376,7 @@ Partial Public Class GOPRI
                         PrintDocument9.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -388,7 +386,7 @@ Partial Public Class GOPRI
                         PrintDocument10.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -398,7 +396,7 @@ Partial Public Class GOPRI
                         PrintDocument12.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -408,7 +406,7 @@ Partial Public Class GOPRI
                         PrintDocument13.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -418,7 +416,7 @@ Partial Public Class GOPRI
                         PrintDocument14.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -428,7 +426,7 @@ Partial Public Class GOPRI
                         PrintDocument15.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
                 Case 17
@@ -437,7 +435,7 @@ Partial Public Class GOPRI
                         PrintDocument16.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
                 Case 18
@@ -446,7 +444,7 @@ Partial Public Class GOPRI
                         PrintDocument17.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
                 Case 19
@@ -455,7 +453,7 @@ Partial Public Class GOPRI
                         PrintDocument18.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
                 Case 20
@@ -464,7 +462,7 @@ Partial Public Class GOPRI
                         PrintDocument19.Print()
 
                     Catch
-                        MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+                        MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
                     End Try
 
@@ -487,7 +485,7 @@ Partial Public Class GOPRI
             PrintDocument26.Print()
 
         Catch
-            MsgBox("ErrorNo=999" & Chr(13) & Chr(10) & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
+            MsgBox("ErrorNo=999" & vbCrLf & "プリンターの電源が入っていないか接続されていません", MsgBoxStyle.Exclamation)
 
             Exit Sub
         End Try
