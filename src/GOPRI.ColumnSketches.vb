@@ -27,8 +27,6 @@ Partial Public Class GOPRI
         LINEX(31) = LINEX(24) + X(26) * SSCALE : LINEY(31) = LINEY(24) + Y(26) * SSCALE
         LINEX(32) = LINEX(24) + X(27) * SSCALE : LINEY(32) = LINEY(24) + Y(27) * SSCALE
 
-        Dim PEN1 As New System.Drawing.Pen(System.Drawing.Color.Black)
-
         ' The loop reads index I + 1, so its upper bound of 29 reaches point 30. Segment 30-31 is
         ' deliberately not drawn, so 31-32 is drawn separately.
         For I = 24 To 29
@@ -79,9 +77,6 @@ Partial Public Class GOPRI
         ' The transform must be reset, or later drawing on this Graphics would stay translated and
         ' rotated.
         HAS.ResetTransform()
-
-        HAS = Nothing
-        PEN1.Dispose()
     End Sub
     '***************************************************************************************
     '*       MOKUZAI PLAN
@@ -121,8 +116,6 @@ Partial Public Class GOPRI
         LINEX(23) = LINEX(14) : LINEY(23) = LINEY(12) + (LINEY(13) - LINEY(12)) * 2 / 3
         LINEX(24) = LINEX(3) + X(21) * SSCALE : LINEY(24) = LINEY(3) - Y(21) * SSCALE
         LINEX(25) = LINEX(3) + X(22) * SSCALE : LINEY(25) = LINEY(3) - Y(22) * SSCALE
-
-        Dim PEN1 As New System.Drawing.Pen(System.Drawing.Color.Black)
 
         ' The loop is split so that segment 16-17 is skipped. The two loops draw 2 through 16 and
         ' 17 through 22.
@@ -208,8 +201,5 @@ Partial Public Class GOPRI
         MO.DrawString(DAT1, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 15)
         ' Pv is drawn 15 px above PH so the two labels do not overlap.
         MO.DrawString(DAT2, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 30)
-
-        MO = Nothing
-        PEN1.Dispose()
     End Sub
 End Class

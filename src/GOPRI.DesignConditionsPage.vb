@@ -337,6 +337,5 @@ Partial Public Class GOPRI
 
                 p.DrawString(PR(202), FONTAP, Brushes.Black, VIEWX(6) - 8, Y5 + Y2 * 4, stringFormat02)
         End Select
-        p = Nothing
     End Sub
 End Class

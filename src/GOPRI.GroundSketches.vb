@@ -4,8 +4,6 @@ Partial Public Class GOPRI
 
     ''' <summary>丸太積み土留工計画図  (一般図)</summary>
     Private Sub MOKUPILE(ByVal MOPI As Graphics)
-        Dim PEN1 As System.Drawing.Pen
-
         ' The extent is set before GraphicsCALC. SSCALE, PLANX1 and PLANY1 are read only after
         ' that call, so keep this order.
         XMAX = System.Math.Abs(X(36)) + System.Math.Abs(X(37))          '作図画面設定
@@ -32,7 +30,6 @@ Partial Public Class GOPRI
 
         '描画
         With MOPI
-            PEN1 = New Pen(Color.Black)
             For I = 26 To 33
                 .DrawLine(Pens.Black, LINEX(I), LINEY(I), LINEX(I + 1), LINEY(I + 1))
             Next
@@ -98,7 +95,6 @@ Partial Public Class GOPRI
             End If
             .DrawString(DAT1, FONTAP, Brushes.Black, LINEX(36) + 5, LINEY(36) - 15)
         End With
-        PEN1.Dispose()
     End Sub
 
     ''' <summary>
@@ -143,10 +139,7 @@ Partial Public Class GOPRI
 
     ''' <summary>算出表フォーム氏除表枠描画</summary>
     Private Sub HYOU(ByVal HU As Graphics)
-        Dim PEN1 As System.Drawing.Pen
-
         With HU
-            PEN1 = New Pen(Color.Black)
             VIEWX(1) = 132
             VIEWX(2) = 196
             VIEWX(3) = 460
@@ -246,12 +239,9 @@ Partial Public Class GOPRI
                     J = 316
             End Select
         End With
-        PEN1.Dispose()
     End Sub
 
     Private Sub DOATU(ByVal DA As Graphics)
-        Dim PEN1 As System.Drawing.Pen
-
         ' The extent spans X(9) to X(7) and Y(20) to Y(7).
         XMAX = X(7) - X(9)          '作図画面設定
         YMAX = Y(7) - Y(20)
@@ -315,7 +305,6 @@ Partial Public Class GOPRI
         ' infinite or NaN, so CInt throws OverflowException.
         LINEX(23) = CInt(LINEX(6) + ((LINEY(6) - LINEY(23)) * (LINEX(10) - LINEX(6))) / (LINEY(6) - LINEY(10)))
         With DA
-            PEN1 = New Pen(Color.Black)
             .DrawLine(Pens.Black, LINEX(1), LINEY(1), LINEX(2), LINEY(2))
             .DrawLine(Pens.Black, LINEX(2), LINEY(2), LINEX(3), LINEY(3))
             .DrawLine(Pens.Black, LINEX(3), LINEY(3), LINEX(6), LINEY(6))
@@ -338,7 +327,6 @@ Partial Public Class GOPRI
             End If
 
         End With
-        PEN1.Dispose()
     End Sub
 
 End Class

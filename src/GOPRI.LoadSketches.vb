@@ -7,7 +7,7 @@ Partial Public Class GOPRI
 
 
     '===============================================================
-    Private Sub GDOATU(ByVal GDA As Graphics)
+    Private Sub GDOATU(ByVal GD As Graphics)
         LINEX(26) = LINEX(13) - 24 : LINEY(26) = LINEY(14)
         ' Dimension line for the lever arm runs 24 px left of point 13, from the base at LINEY(14)
         ' up to the resultant's height.
@@ -20,8 +20,6 @@ Partial Public Class GOPRI
         ' resultant arrows sit on that line. LINEY(6) and LINEY(10) must differ, or this divides
         ' by zero.
         LINEX(23) = LINEX(6) + ((LINEY(6) - LINEY(23)) * (LINEX(10) - LINEX(6))) / (LINEY(6) - LINEY(10))
-        Dim GD As Graphics = GDA
-        Dim PENA As New Pen(Color.Black)
         For I = 11 To 13
             GD.DrawLine(Pens.Black, LINEX(I), LINEY(I), LINEX(I + 1), LINEY(I + 1))
         Next
@@ -77,12 +75,9 @@ Partial Public Class GOPRI
         ' Pv goes 15 px above PH so the two labels stack without overlapping.
         GD.DrawString(DAT1, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 15)
         GD.DrawString(DAT2, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 30)
-        ' This only drops the local reference. The caller still owns the Graphics passed in.
-        GD = Nothing
-        PENA.Dispose()
     End Sub
     '===============================================================
-    Private Sub SDOATU(ByVal SDA As Graphics)
+    Private Sub SDOATU(ByVal SD As Graphics)
 
         LINEX(26) = LINEX(13) - 24 : LINEY(26) = LINEY(14)
         LINEX(27) = LINEX(26) : LINEY(27) = LINEY(12) + (LINEY(13) - LINEY(12)) / 2
@@ -91,7 +86,6 @@ Partial Public Class GOPRI
         LINEY(23) = LINEY(12) + (LINEY(13) - LINEY(12)) / 2
         LINEX(23) = LINEX(6) + ((LINEY(6) - LINEY(23)) * (LINEX(10) - LINEX(6))) / (LINEY(6) - LINEY(10))
 
-        Dim SD As Graphics = SDA
         Dim PENA As New Pen(Color.Black)
         Dim BRU As New HatchBrush(HatchStyle.Vertical, Color.Black, Color.White)
         For I = 11 To 13
@@ -147,13 +141,11 @@ Partial Public Class GOPRI
         End If
         SD.DrawString(DAT1, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 15)
         SD.DrawString(DAT2, FONTAP, Brushes.Black, LINEX(23) + 5, LINEY(23) - 30)
-        SD = Nothing
         PENA.Dispose()
         BRU.Dispose()
     End Sub
     '===============================================================
-    Private Sub ZAHYOU(ByVal ZA As Graphics)
-        Dim ZAG As Graphics = ZA
+    Private Sub ZAHYOU(ByVal ZAG As Graphics)
         Dim Pena = New Pen(Color.Black)
         Pena.DashStyle = Drawing2D.DashStyle.DashDot
 
@@ -162,11 +154,10 @@ Partial Public Class GOPRI
         ZAG.DrawLine(Pena, LINEX(3), LINEY(3), LINEX(3), LINEY(17) - 20)
         ZAG.DrawString("X", FONTAP, Brushes.Black, LINEX(17) + 40, LINEY(3) + 8)
         ZAG.DrawString("Y", FONTAP, Brushes.Black, LINEX(3) - 12, LINEY(17) - 28)
-        ZAG = Nothing
         Pena.Dispose()
     End Sub
     '===============================================================
-    Private Sub ANTEI(ByVal AN As Graphics)
+    Private Sub ANTEI(ByVal ANG As Graphics)
         L1 = 0.5
         L2 = 1
         L3 = 1.5
@@ -181,8 +172,6 @@ Partial Public Class GOPRI
         LINEX(7) = 380 : LINEY(7) = 290
         LINEX(8) = 380 : LINEY(8) = 240
 
-        Dim ANG As Graphics = AN
-        Dim PENA As New Pen(Color.Black)
         For I = 1 To 3
             ANG.DrawLine(Pens.Black, LINEX(I), LINEY(I), LINEX(I + 1), LINEY(I + 1))
         Next
@@ -220,8 +209,5 @@ Partial Public Class GOPRI
 
         TBNO = "B = " & Format$(C(49), "##0.000") & " m"
         ANG.DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
-        ANG = Nothing
-
-        PENA.Dispose()
     End Sub
 End Class

@@ -8,7 +8,7 @@ Partial Public Class GOPRI
     '==========================
     '　　金物個所略図作成
     '==========================
-    Private Sub KIWAKUTUME(ByVal KIT As System.Drawing.Graphics)
+    Private Sub KIWAKUTUME(ByVal GR_LINE As System.Drawing.Graphics)
         ' Extents of the frame, from X(9) to X(7) and from Y(20) to Y(7). They must be set before
         ' GraphicsCALC, because PLANX1, PLANY1 and SSCALE are read only after that call.
         XMAX = X(7) - X(9)
@@ -77,9 +77,7 @@ Partial Public Class GOPRI
         LINEY(23) = LINEY(6)
 
         'もろもろ（ちゃんとした図です）の作図
-        Dim GR_LINE As Drawing.Graphics
         Dim PENRE As Drawing.Pen
-        GR_LINE = KIT
         PENRE = New Drawing.Pen(Drawing.Color.Black)
         PENRE.DashStyle = System.Drawing.Drawing2D.DashStyle.DashDot
         ' The axes run 40 units past A and 15 units above A so that the X and Y labels fit.
@@ -111,15 +109,13 @@ Partial Public Class GOPRI
         GR_LINE.DrawString("B'", FONTAP, Drawing.Brushes.Black, LINEX(13) + 4, LINEY(13) - 16)
         GR_LINE.DrawString("C'", FONTAP, Drawing.Brushes.Black, LINEX(14) - 16, LINEY(14) - 16)
         GR_LINE.DrawString("D'", FONTAP, Drawing.Brushes.Black, LINEX(15) - 16, LINEY(15) - 16)
-        ' Only the local reference is cleared. The surface belongs to the caller and stays open.
-        GR_LINE = Nothing
         PENRE.Dispose()
     End Sub
 
     '===============
     ' 　　流星作図
     '===============
-    Private Sub RYUSEI(ByVal RYU As System.Drawing.Graphics)
+    Private Sub RYUSEI(ByVal GR_LINE As System.Drawing.Graphics)
         XMAX = X(22) - X(21)
         YMAX = Math.Abs(Y(23)) + Y(25)
         Call GraphicsCALC()
@@ -156,10 +152,6 @@ Partial Public Class GOPRI
         LINEX(32) = LINEX(24) + (X(27) * SSCALE)
         LINEY(32) = LINEY(24) + (Y(27) * SSCALE)
 
-        Dim GR_LINE As Drawing.Graphics
-        Dim PENRE As Drawing.Pen
-        GR_LINE = RYU
-        PENRE = New Drawing.Pen(Color.Black)
         ' Points 27 and 30 repeat 24 and 25, so this one loop draws the whole outline 24 through
         ' 30.
         For I = 24 To 29
@@ -208,14 +200,12 @@ Partial Public Class GOPRI
         ' Sets the transform back to identity. Any transform the caller had on this surface is
         ' cleared as well.
         GR_LINE.ResetTransform()
-        GR_LINE = Nothing
-        PENRE.Dispose()
     End Sub
 
     '=================
     '   桟木の大きさ作図
     '=================
-    Private Sub NUKI(ByVal NU As System.Drawing.Graphics)
+    Private Sub NUKI(ByVal GR_LINE As System.Drawing.Graphics)
         XMAX = X(31) - X(30)
         YMAX = Math.Abs(Y(38)) + Y(34)
         Call GraphicsCALC()
@@ -263,10 +253,6 @@ Partial Public Class GOPRI
             J = J + 1
         Next
 
-        Dim GR_LINE As Drawing.Graphics
-        Dim PENRE As Drawing.Pen
-        GR_LINE = NU
-        PENRE = New Drawing.Pen(Color.Black)
         ' Draws 40-41 through 44-45. The line after it joins 40 to 44.
         For I = 40 To 44
             GR_LINE.DrawLine(Drawing.Pens.Black, LINEX(I), LINEY(I), LINEX(I + 1), LINEY(I + 1))
@@ -323,8 +309,6 @@ Partial Public Class GOPRI
         LINE1 = GR_LINE.MeasureString(TBNO, FONTAP).Width
         GR_LINE.DrawString(TBNO, FONTAP, Drawing.Brushes.Black, (LINEX(44) + LINEX(45)) / 2, LINEY(44) - 16, stringFormat01)
 
-        GR_LINE = Nothing
-        PENRE.Dispose()
     End Sub
 
 End Class

@@ -78,15 +78,12 @@ Partial Public Class GOPRI
         LINEY(15) = 315
 
         With SAN
-            Dim PendParent As New Pen(Color.Black)
-            PendParent.DashStyle = Drawing2D.DashStyle.DashDot
-            .DrawLine(PendParent, LINEX(9), LINEY(9), LINEX(10), LINEY(10))
-            PendParent.Dispose()
+            Dim CL As New Pen(Color.Black)
+            CL.DashStyle = Drawing2D.DashStyle.DashDot
+            .DrawLine(CL, LINEX(9), LINEY(9), LINEX(10), LINEY(10))
+            CL.Dispose()
         End With
         With SAN
-
-            Dim Pen1 As New Pen(Color.Black)
-
             For I = 1 To 3
                 SAN.DrawLine(Pens.Black, LINEX(I), LINEY(I), LINEX(I + 1), LINEY(I + 1))
             Next I
@@ -168,7 +165,6 @@ Partial Public Class GOPRI
             ' px whatever the value.
             TBNO = "B = " + Format(C(49), "##0.000") + " m"
             SAN.DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
-            Pen1.Dispose()
         End With
 
     End Sub
@@ -225,17 +221,15 @@ Partial Public Class GOPRI
         LINEY(13) = 240
 
         With TEN
-            Dim PendParent As New Pen(Color.Black)
-            PendParent.DashStyle = Drawing2D.DashStyle.DashDot
-            .DrawLine(PendParent, LINEX(9), LINEY(9), LINEX(10), LINEY(10))
+            Dim CL As New Pen(Color.Black)
+            CL.DashStyle = Drawing2D.DashStyle.DashDot
+            .DrawLine(CL, LINEX(9), LINEY(9), LINEX(10), LINEY(10))
 
-            PendParent.Dispose()
+            CL.Dispose()
         End With
 
 
         With TEN
-            Dim Pen1 As New Pen(Color.Black)
-
             For I = 1 To 3
                 TEN.DrawLine(Pens.Black, LINEX(I), LINEY(I), LINEX(I + 1), LINEY(I + 1))
             Next I
@@ -292,7 +286,6 @@ Partial Public Class GOPRI
             TEN.DrawString("e", FONTAP, Brushes.Black, (LINEX(11) + LINEX(12)) / 2, LINEY(12) - 16, stringFormat01)
             TBNO = "B = " + Format(C(49), "##0.000") + " m"
             TEN.DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
-            Pen1.Dispose()
         End With
 
     End Sub

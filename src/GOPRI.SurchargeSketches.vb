@@ -44,7 +44,6 @@ Partial Public Class GOPRI
         LINEX(20) = CInt(LINEX(3) + X(0) * SSCALE) : LINEY(20) = CInt(LINEY(3) - Y(0) * SSCALE)
         LINEX(21) = CInt(LINEX(3) + X(3) * SSCALE) : LINEY(21) = CInt(LINEY(3) - Y(3) * SSCALE)
         LINEX(22) = CInt(LINEX(3) + X(2) * SSCALE) : LINEY(22) = CInt(LINEY(3) - Y(2) * SSCALE)
-        Dim pn As New Pen(Color.Black)
         '基本
         With ZY
             .DrawLine(Pens.Black, LINEX(1), LINEY(1), LINEX(2), LINEY(2))
@@ -61,7 +60,6 @@ Partial Public Class GOPRI
             .DrawString("E", FONTAP, Brushes.Black, LINEX(18) - 4, LINEY(18) - 16)
             .DrawString("F", FONTAP, Brushes.Black, LINEX(11) - 4, LINEY(11) - 16)
         End With
-        pn.Dispose()
     End Sub
 
     ''' <summary>
@@ -154,12 +152,11 @@ Partial Public Class GOPRI
         ' The eccentricity arrow runs 30 px left of the centre line, toward the qmax side.
         LINEX(12) = 250 : LINEY(12) = 190
         LINEX(13) = 250 : LINEY(13) = 240
-        Dim pn, n As Pen
+        Dim CL As Pen
         With DAI
-            n = New Pen(Color.Black)
-            n.DashStyle = DashStyle.DashDot
-            .DrawLine(n, LINEX(9), LINEY(9), LINEX(10), LINEY(10))
-            pn = New Pen(Color.Black)
+            CL = New Pen(Color.Black)
+            CL.DashStyle = DashStyle.DashDot
+            .DrawLine(CL, LINEX(9), LINEY(9), LINEX(10), LINEY(10))
             For I = 1 To 3
                 .DrawLine(Pens.Black, LINEX(I), LINEY(I), LINEX(I + 1), LINEY(I + 1))
             Next
@@ -213,8 +210,7 @@ Partial Public Class GOPRI
             .DrawString(TBNO, FONTAP, Brushes.Black, (LINEX(6) + LINEX(7)) / 2, (LINEY(6) + LINEY(7)) / 2 - 16, stringFormat01)
         End With
 
-        n.Dispose()
-        pn.Dispose()
+        CL.Dispose()
     End Sub
 
 End Class

@@ -100,7 +100,6 @@ Partial Public Class GOPRI
         'UPPER and LOWER WALL **********
 
         'BACK WALL
-        Dim SEN As New System.Drawing.Pen(System.Drawing.Color.Black)
 
         With DM
             For I = 1 To 15
@@ -204,8 +203,6 @@ Partial Public Class GOPRI
 
 
         End With
-
-        SEN.Dispose()
     End Sub
 
 
