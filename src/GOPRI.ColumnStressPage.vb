@@ -211,10 +211,9 @@ Partial Public Class GOPRI
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim X As Object = ListBox1.SelectedItem
         ' The first two characters of the item are read as the number. Val gives 0 when they are
         ' not digits. NumericUpDown throws if the value falls outside its Minimum and Maximum.
-        NumericUpDown1.Value = Val(Microsoft.VisualBasic.Left(X, 2))
+        NumericUpDown1.Value = Val(Microsoft.VisualBasic.Left(ListBox1.SelectedItem, 2))
         PageSet()
     End Sub
 

@@ -11,17 +11,13 @@ Partial Public Class GOPRI
         End If
 
         '出力グラフのパスを取得
-        Dim filename As String
-        Dim pathString As String
+        Dim folder As String
         ' The graph bitmaps are looked up in the current working directory, not the program
         ' folder, so a changed working directory changes where MD2 to MD4 are found.
-        filename = System.IO.Directory.GetCurrentDirectory() '(捜したいパス)
-        pathString = System.IO.Path.Combine(filename, "MD2.BMP") '(捜したいファイル名)
-        GRAPPATH1 = pathString
-        pathString = System.IO.Path.Combine(filename, "MD3.BMP") '(捜したいファイル名)
-        GRAPPATH2 = pathString
-        pathString = System.IO.Path.Combine(filename, "MD4.BMP") '(捜したいファイル名)
-        GRAPPATH3 = pathString
+        folder = System.IO.Directory.GetCurrentDirectory() '(捜したいパス)
+        GRAPPATH1 = System.IO.Path.Combine(folder, "MD2.BMP") '(捜したいファイル名)
+        GRAPPATH2 = System.IO.Path.Combine(folder, "MD3.BMP") '(捜したいファイル名)
+        GRAPPATH3 = System.IO.Path.Combine(folder, "MD4.BMP") '(捜したいファイル名)
 
         'データファイルＯＰＥＮ
         filenum = FreeFile()

@@ -200,11 +200,9 @@ Partial Public Class GOPRI
 
     ''////////////////////////////////////////////////////////////////////////////////////////////////
     Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox6.SelectedIndexChanged
-        Dim ZoomS As String
-        ZoomS = ComboBox6.Text
         ' Matching is on the exact text, including the leading space in the two digit entries such
         ' as " 75%". Text that matches no case leaves the zoom as it was.
-        Select Case ZoomS
+        Select Case ComboBox6.Text
             Case "自動"
                 ' With AutoZoom on, the control fits the page to its own size and the Zoom value
                 ' is not applied.
