@@ -48,16 +48,16 @@ Partial Public Class GOPRI
             XXX = .MeasureString("ｑ ＝ ", FONTAP)
             LINE2 = XXX.Width
             XXX = .MeasureString(PTEXT(10), FONTAP)
-            YYY = CType(XXX.Width, Single)
+            YYY = XXX.Width
             ZZZ = .MeasureString(PTEXT(3), FONTAP)
             ' The value column takes the wider of PTEXT(10) and PTEXT(3), plus 12. For widths of
             ' 40 and 30 it is 52.
             If YYY > ZZZ.Width Then
                 WWW = .MeasureString(PTEXT(10), FONTAP)
-                LINE3 = CType((WWW.Width + 12), Single)
+                LINE3 = WWW.Width + 12
             Else
                 XXX = .MeasureString(PTEXT(3), FONTAP)
-                LINE3 = CType((XXX.Width + 12), Single)
+                LINE3 = XXX.Width + 12
             End If
             XXX = .MeasureString(BSE2, FONTAP)
             LINE4 = XXX.Width
@@ -153,14 +153,14 @@ Partial Public Class GOPRI
             XXX = .MeasureString("ｑ ＝ ", FONTAP)
             LINE2 = XXX.Width
             XXX = .MeasureString(PTEXT(10), FONTAP)
-            YYY = CType(XXX.Width, Single)
+            YYY = XXX.Width
             ZZZ = .MeasureString(PTEXT(3), FONTAP)
             If YYY > ZZZ.Width Then
                 WWW = .MeasureString(PTEXT(10), FONTAP)
-                LINE3 = CType((WWW.Width + 12), Single)
+                LINE3 = WWW.Width + 12
             Else
                 XXX = .MeasureString(PTEXT(3), FONTAP)
-                LINE3 = CType((XXX.Width + 12), Single)
+                LINE3 = XXX.Width + 12
             End If
             XXX = .MeasureString(BSE2, FONTAP)
             LINE4 = XXX.Width

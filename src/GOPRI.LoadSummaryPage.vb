@@ -87,108 +87,108 @@ Partial Public Class GOPRI
             .DrawLine(Pens.Black, 632, J + 24, 632, J4 + 24)
             .DrawLine(Pens.Black, 728, J, 728, J4 + 24)
 
-            .DrawString("鉛直力", FONTAP, Brushes.Black, 264, CInt(J + 5), stringFormat01)
-            .DrawString("水平力", FONTAP, Brushes.Black, 348, CInt(J + 5), stringFormat01)
-            .DrawString("アーム長", FONTAP, Brushes.Black, 464, CInt(J + 5), stringFormat01)
-            .DrawString("曲げモーメント", FONTAP, Brushes.Black, 632, CInt(J + 5), stringFormat01)
-            .DrawString("Ｖ(" & BSE1 & ")", FONTAP, Brushes.Black, 264, CInt(J + 29), stringFormat01)
-            .DrawString("Ｈ(" & BSE1 & ")", FONTAP, Brushes.Black, 348, CInt(J + 29), stringFormat01)
-            .DrawString("Ｘ(m)", FONTAP, Brushes.Black, 428, CInt(J + 29), stringFormat01)
-            .DrawString("Ｙ(m)", FONTAP, Brushes.Black, 500, CInt(J + 29), stringFormat01)
-            .DrawString("Mx(" & BSE10 & ")", FONTAP, Brushes.Black, 584, CInt(J + 29), stringFormat01)
-            .DrawString("My(" & BSE10 & ")", FONTAP, Brushes.Black, 682, CInt(J + 29), stringFormat01)
-            .DrawString("背面土土圧", FONTAP, Brushes.Black, 160, CInt(J + 53), stringFormat01)
-            .DrawString("背面土粘着力", FONTAP, Brushes.Black, 160, CInt(J + 77), stringFormat01)
-            .DrawString("荷載荷重土圧", FONTAP, Brushes.Black, 160, CInt(J + 101), stringFormat01)
-            .DrawString("壁　　体", FONTAP, Brushes.Black, 160, CInt(J + 125), stringFormat01)
+            .DrawString("鉛直力", FONTAP, Brushes.Black, 264, J + 5, stringFormat01)
+            .DrawString("水平力", FONTAP, Brushes.Black, 348, J + 5, stringFormat01)
+            .DrawString("アーム長", FONTAP, Brushes.Black, 464, J + 5, stringFormat01)
+            .DrawString("曲げモーメント", FONTAP, Brushes.Black, 632, J + 5, stringFormat01)
+            .DrawString("Ｖ(" & BSE1 & ")", FONTAP, Brushes.Black, 264, J + 29, stringFormat01)
+            .DrawString("Ｈ(" & BSE1 & ")", FONTAP, Brushes.Black, 348, J + 29, stringFormat01)
+            .DrawString("Ｘ(m)", FONTAP, Brushes.Black, 428, J + 29, stringFormat01)
+            .DrawString("Ｙ(m)", FONTAP, Brushes.Black, 500, J + 29, stringFormat01)
+            .DrawString("Mx(" & BSE10 & ")", FONTAP, Brushes.Black, 584, J + 29, stringFormat01)
+            .DrawString("My(" & BSE10 & ")", FONTAP, Brushes.Black, 682, J + 29, stringFormat01)
+            .DrawString("背面土土圧", FONTAP, Brushes.Black, 160, J + 53, stringFormat01)
+            .DrawString("背面土粘着力", FONTAP, Brushes.Black, 160, J + 77, stringFormat01)
+            .DrawString("荷載荷重土圧", FONTAP, Brushes.Black, 160, J + 101, stringFormat01)
+            .DrawString("壁　　体", FONTAP, Brushes.Black, 160, J + 125, stringFormat01)
             J6 = J + 149
 
             If D(0) = 1 Then
-                .DrawString("控　　木", FONTAP, Brushes.Black, 160, CInt(J6), stringFormat01)
-                .DrawString("横　　木", FONTAP, Brushes.Black, 160, CInt(J6 + 24), stringFormat01)
+                .DrawString("控　　木", FONTAP, Brushes.Black, 160, J6, stringFormat01)
+                .DrawString("横　　木", FONTAP, Brushes.Black, 160, J6 + 24, stringFormat01)
                 J6 = J6 + 48
             End If
 
-            .DrawString("上載土砂", FONTAP, Brushes.Black, 160, CInt(J6), stringFormat01)
-            .DrawString("載荷荷重", FONTAP, Brushes.Black, 160, CInt(J6 + 24), stringFormat01)
-            .DrawString("計", FONTAP, Brushes.Black, 160, CInt(J6 + 48), stringFormat01)
+            .DrawString("上載土砂", FONTAP, Brushes.Black, 160, J6, stringFormat01)
+            .DrawString("載荷荷重", FONTAP, Brushes.Black, 160, J6 + 24, stringFormat01)
+            .DrawString("計", FONTAP, Brushes.Black, 160, J6 + 48, stringFormat01)
             ' Each row's text sits 5 below its line (48 + 5 for the first data row), and values
             ' are placed 4 left of each column's right border.
             J5 = J + 53
-            .DrawString(PR(311), FONTAP, Brushes.Black, 300, CInt(J5), stringFormat02)
-            .DrawString(PR(308), FONTAP, Brushes.Black, 388, CInt(J5), stringFormat02)
-            .DrawString(PR(620), FONTAP, Brushes.Black, 460, CInt(J5), stringFormat02)
-            .DrawString(PR(621), FONTAP, Brushes.Black, 532, CInt(J5), stringFormat02)
-            .DrawString(PR(333), FONTAP, Brushes.Black, 628, CInt(J5), stringFormat02)
-            .DrawString(PR(330), FONTAP, Brushes.Black, 724, CInt(J5), stringFormat02)
+            .DrawString(PR(311), FONTAP, Brushes.Black, 300, J5, stringFormat02)
+            .DrawString(PR(308), FONTAP, Brushes.Black, 388, J5, stringFormat02)
+            .DrawString(PR(620), FONTAP, Brushes.Black, 460, J5, stringFormat02)
+            .DrawString(PR(621), FONTAP, Brushes.Black, 532, J5, stringFormat02)
+            .DrawString(PR(333), FONTAP, Brushes.Black, 628, J5, stringFormat02)
+            .DrawString(PR(330), FONTAP, Brushes.Black, 724, J5, stringFormat02)
             J5 = J5 + 24
 
             ' The PR indices do not follow row order; the cohesion row reads the
             ' 313/310/624/625/335/332 group, and the surcharge row reads the lower-numbered group.
-            .DrawString(PR(313), FONTAP, Brushes.Black, 300, CInt(J5), stringFormat02)
-            .DrawString(PR(310), FONTAP, Brushes.Black, 388, CInt(J5), stringFormat02)
-            .DrawString(PR(624), FONTAP, Brushes.Black, 460, CInt(J5), stringFormat02)
-            .DrawString(PR(625), FONTAP, Brushes.Black, 532, CInt(J5), stringFormat02)
-            .DrawString(PR(335), FONTAP, Brushes.Black, 628, CInt(J5), stringFormat02)
-            .DrawString(PR(332), FONTAP, Brushes.Black, 724, CInt(J5), stringFormat02)
+            .DrawString(PR(313), FONTAP, Brushes.Black, 300, J5, stringFormat02)
+            .DrawString(PR(310), FONTAP, Brushes.Black, 388, J5, stringFormat02)
+            .DrawString(PR(624), FONTAP, Brushes.Black, 460, J5, stringFormat02)
+            .DrawString(PR(625), FONTAP, Brushes.Black, 532, J5, stringFormat02)
+            .DrawString(PR(335), FONTAP, Brushes.Black, 628, J5, stringFormat02)
+            .DrawString(PR(332), FONTAP, Brushes.Black, 724, J5, stringFormat02)
 
             J5 = J5 + 24
 
-            .DrawString(PR(312), FONTAP, Brushes.Black, 300, CInt(J5), stringFormat02)
-            .DrawString(PR(309), FONTAP, Brushes.Black, 388, CInt(J5), stringFormat02)
-            .DrawString(PR(622), FONTAP, Brushes.Black, 460, CInt(J5), stringFormat02)
-            .DrawString(PR(623), FONTAP, Brushes.Black, 532, CInt(J5), stringFormat02)
-            .DrawString(PR(334), FONTAP, Brushes.Black, 628, CInt(J5), stringFormat02)
-            .DrawString(PR(331), FONTAP, Brushes.Black, 724, CInt(J5), stringFormat02)
+            .DrawString(PR(312), FONTAP, Brushes.Black, 300, J5, stringFormat02)
+            .DrawString(PR(309), FONTAP, Brushes.Black, 388, J5, stringFormat02)
+            .DrawString(PR(622), FONTAP, Brushes.Black, 460, J5, stringFormat02)
+            .DrawString(PR(623), FONTAP, Brushes.Black, 532, J5, stringFormat02)
+            .DrawString(PR(334), FONTAP, Brushes.Black, 628, J5, stringFormat02)
+            .DrawString(PR(331), FONTAP, Brushes.Black, 724, J5, stringFormat02)
 
             J5 = J5 + 24
 
             If D(0) = 1 Then
-                .DrawString(PR(329), FONTAP, Brushes.Black, 300, CInt(J5), stringFormat02)
+                .DrawString(PR(329), FONTAP, Brushes.Black, 300, J5, stringFormat02)
             Else
-                .DrawString(PR(315), FONTAP, Brushes.Black, 300, CInt(J5), stringFormat02)
+                .DrawString(PR(315), FONTAP, Brushes.Black, 300, J5, stringFormat02)
             End If
             ' A dash at mid-row marks an empty cell, here H and My, because the wall weight gives
             ' only a vertical force.
             .DrawLine(Pens.Black, 324, J5 + 7, 372, J5 + 7)
-            .DrawString(PR(316), FONTAP, Brushes.Black, 460, CInt(J5), stringFormat02)
-            .DrawString(PR(317), FONTAP, Brushes.Black, 532, CInt(J5), stringFormat02)
-            .DrawString(PR(336), FONTAP, Brushes.Black, 628, CInt(J5), stringFormat02)
+            .DrawString(PR(316), FONTAP, Brushes.Black, 460, J5, stringFormat02)
+            .DrawString(PR(317), FONTAP, Brushes.Black, 532, J5, stringFormat02)
+            .DrawString(PR(336), FONTAP, Brushes.Black, 628, J5, stringFormat02)
             .DrawLine(Pens.Black, 652, J5 + 7, 708, J5 + 7)
 
             J5 = J5 + 24
 
             If D(0) = 1 Then
                 For I = 0 To 1
-                    .DrawString(PR(326 + I * 2), FONTAP, Brushes.Black, 300, CInt(J5), stringFormat02)
+                    .DrawString(PR(326 + I * 2), FONTAP, Brushes.Black, 300, J5, stringFormat02)
                     .DrawLine(Pens.Black, 324, J5 + 7, 372, J5 + 7)
                     ' Both bracing rows reuse the wall's arm lengths PR(316) and PR(317).
-                    .DrawString(PR(316), FONTAP, Brushes.Black, 460, CInt(J5), stringFormat02)
-                    .DrawString(PR(317), FONTAP, Brushes.Black, 532, CInt(J5), stringFormat02)
-                    .DrawString(PR(339 + I), FONTAP, Brushes.Black, 628, CInt(J5), stringFormat02)
+                    .DrawString(PR(316), FONTAP, Brushes.Black, 460, J5, stringFormat02)
+                    .DrawString(PR(317), FONTAP, Brushes.Black, 532, J5, stringFormat02)
+                    .DrawString(PR(339 + I), FONTAP, Brushes.Black, 628, J5, stringFormat02)
                     .DrawLine(Pens.Black, 652, J5 + 7, 708, J5 + 7)
                     J5 = J5 + 24
                 Next
             End If
             For I = 0 To 1
-                .DrawString(PR(319 + I * 3), FONTAP, Brushes.Black, 300, CInt(J5), stringFormat02)
+                .DrawString(PR(319 + I * 3), FONTAP, Brushes.Black, 300, J5, stringFormat02)
                 .DrawLine(Pens.Black, 324, J5 + 7, 372, J5 + 7)
-                .DrawString(PR(320 + I * 3), FONTAP, Brushes.Black, 460, CInt(J5), stringFormat02)
-                .DrawString(PR(321 + I * 3), FONTAP, Brushes.Black, 532, CInt(J5), stringFormat02)
-                .DrawString(PR(337 + I), FONTAP, Brushes.Black, 628, CInt(J5), stringFormat02)
+                .DrawString(PR(320 + I * 3), FONTAP, Brushes.Black, 460, J5, stringFormat02)
+                .DrawString(PR(321 + I * 3), FONTAP, Brushes.Black, 532, J5, stringFormat02)
+                .DrawString(PR(337 + I), FONTAP, Brushes.Black, 628, J5, stringFormat02)
                 .DrawLine(Pens.Black, 652, J5 + 7, 708, J5 + 7)
                 J5 = J5 + 24
             Next
-            .DrawString(PR(344), FONTAP, Brushes.Black, 300, CInt(J5), stringFormat02)
-            .DrawString(PR(345), FONTAP, Brushes.Black, 388, CInt(J5), stringFormat02)
+            .DrawString(PR(344), FONTAP, Brushes.Black, 300, J5, stringFormat02)
+            .DrawString(PR(345), FONTAP, Brushes.Black, 388, J5, stringFormat02)
             ' The total row gives no arm lengths, so both X and Y cells are dashed.
             .DrawLine(Pens.Black, 412, J5 + 7, 444, J5 + 7)
             .DrawLine(Pens.Black, 484, J5 + 7, 516, J5 + 7)
-            .DrawString(PR(342), FONTAP, Brushes.Black, 628, CInt(J5), stringFormat02)
-            .DrawString(PR(341), FONTAP, Brushes.Black, 724, CInt(J5), stringFormat02)
+            .DrawString(PR(342), FONTAP, Brushes.Black, 628, J5, stringFormat02)
+            .DrawString(PR(341), FONTAP, Brushes.Black, 724, J5, stringFormat02)
             J5 = J5 + 24
-            .DrawString("Mx－My＝", FONTAP, Brushes.Black, 630, CInt(J5), stringFormat02)
-            .DrawString(PR(343), FONTAP, Brushes.Black, 724, CInt(J5), stringFormat02)
+            .DrawString("Mx－My＝", FONTAP, Brushes.Black, 630, J5, stringFormat02)
+            .DrawString(PR(343), FONTAP, Brushes.Black, 724, J5, stringFormat02)
         End With
     End Sub
 End Class

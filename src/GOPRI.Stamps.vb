@@ -320,11 +320,11 @@ Partial Public Class GOPRI
                 Case ""
                     ' Right corners anchor at PAPERSIZEWIDTH - XXBOTTOM. For example 827 - 40 =
                     ' 787, plus AXXX.
-                    TIME2(0) = CInt(PAPERSIZEWIDTH - XXBOTTOM) + AXXX
+                    TIME2(0) = PAPERSIZEWIDTH - XXBOTTOM + AXXX
                     ' The gap is three line heights measured on CStr of the picker value, not on
                     ' the formatted text. With a height of 20, YYTOP 100 and AYYY 0, y = 100 - 60
                     ' = 40.
-                    TIME2(1) = CInt(CSng((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY))
+                    TIME2(1) = CInt((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     ' A blank format falls back to year, month and day in the Japanese style.
                     If ComboBoxA1.Text = "" Then
@@ -339,23 +339,23 @@ Partial Public Class GOPRI
                     ' Right corners use stringFormat02. The underline and box below run from x
                     ' minus the text width up to x, so they line up only while stringFormat02 ends
                     ' the text at x.
-                    DT.DrawString(TIME, FONTA, Brushes.Black, CInt(TIME2(0)), CInt(TIME2(1)), stringFormat02)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(0), TIME2(1), stringFormat02)
 
                     If CheckBoxAU.Checked = True Then
                         ' The underline sits one text height below y, which is the bottom edge of
                         ' the box.
-                        DT.DrawLine(System.Drawing.Pens.Black, (TIME2(0) - DT.MeasureString(TIME, FONTA).Width), TIME2(1) + DT.MeasureString(TIME, FONTA).Height, CInt(TIME2(0)), TIME2(1) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, (TIME2(0) - DT.MeasureString(TIME, FONTA).Width), TIME2(1) + DT.MeasureString(TIME, FONTA).Height, TIME2(0), TIME2(1) + DT.MeasureString(TIME, FONTA).Height)
 
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, (TIME2(0) - DT.MeasureString(TIME, FONTA).Width), CInt(TIME2(1)), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, (TIME2(0) - DT.MeasureString(TIME, FONTA).Width), TIME2(1), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
 
                     End If
 
                 Case "右上"
-                    TIME2(2) = CInt(PAPERSIZEWIDTH - XXBOTTOM) + AXXX
-                    TIME2(3) = CInt(CSng((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY))
+                    TIME2(2) = PAPERSIZEWIDTH - XXBOTTOM + AXXX
+                    TIME2(3) = CInt((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     If ComboBoxA1.Text = "" Then
                         TIME = Format(DateTimePickerA.Value, "yyyy年M月d日")
@@ -363,21 +363,21 @@ Partial Public Class GOPRI
                         TIME = Format(DateTimePickerA.Value, ComboBoxA1.Text)
                     End If
 
-                    DT.DrawString(TIME, FONTA, Brushes.Black, CInt(TIME2(2)), CInt(TIME2(3)), stringFormat02)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(2), TIME2(3), stringFormat02)
 
                     If CheckBoxAU.Checked = True Then
-                        DT.DrawLine(System.Drawing.Pens.Black, (TIME2(2) - DT.MeasureString(TIME, FONTA).Width), TIME2(3) + DT.MeasureString(TIME, FONTA).Height, CInt(TIME2(2)), TIME2(3) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, (TIME2(2) - DT.MeasureString(TIME, FONTA).Width), TIME2(3) + DT.MeasureString(TIME, FONTA).Height, TIME2(2), TIME2(3) + DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, (TIME2(2) - DT.MeasureString(TIME, FONTA).Width), CInt(TIME2(3)), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, (TIME2(2) - DT.MeasureString(TIME, FONTA).Width), TIME2(3), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                 Case "左上"
                     ' Left corners anchor at XXTOP, and their underline and box run rightward from
                     ' x.
-                    TIME2(4) = CInt(XXTOP) + AXXX
-                    TIME2(5) = CInt(CSng((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY))
+                    TIME2(4) = XXTOP + AXXX
+                    TIME2(5) = CInt((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     If ComboBoxA1.Text = "" Then
                         TIME = Format(DateTimePickerA.Value, "yyyy年M月d日")
@@ -386,41 +386,41 @@ Partial Public Class GOPRI
                     End If
 
                     ' Left corners use stringFormat03, with x as the left edge of the text.
-                    DT.DrawString(TIME, FONTA, Brushes.Black, CInt(TIME2(4)), CInt(TIME2(5)), stringFormat03)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(4), TIME2(5), stringFormat03)
 
                     If CheckBoxAU.Checked = True Then
-                        DT.DrawLine(System.Drawing.Pens.Black, CInt(TIME2(4)), TIME2(5) + DT.MeasureString(TIME, FONTA).Height, TIME2(4) + DT.MeasureString(TIME, FONTA).Width, TIME2(5) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, TIME2(4), TIME2(5) + DT.MeasureString(TIME, FONTA).Height, TIME2(4) + DT.MeasureString(TIME, FONTA).Width, TIME2(5) + DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, CInt(TIME2(4)), CInt(TIME2(5)), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, TIME2(4), TIME2(5), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                 Case "右下"
-                    TIME2(6) = CInt(PAPERSIZEWIDTH - XXBOTTOM) + AXXX
+                    TIME2(6) = PAPERSIZEWIDTH - XXBOTTOM + AXXX
                     ' Bottom corners sit three line heights below the frame bottom. With YYTOP
                     ' 100, YYHEIGHT 600 and height 20, y = 700 + 60 = 760.
-                    TIME2(7) = CInt(CSng(((YYTOP + YYHEIGHT) + (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY))
+                    TIME2(7) = CInt(((YYTOP + YYHEIGHT) + (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     If ComboBoxA1.Text = "" Then
                         TIME = Format(DateTimePickerA.Value, "yyyy年M月d日")
                     Else
                         TIME = Format(DateTimePickerA.Value, ComboBoxA1.Text)
                     End If
-                    DT.DrawString(TIME, FONTA, Brushes.Black, CInt(TIME2(6)), CInt(TIME2(7)), stringFormat02)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(6), TIME2(7), stringFormat02)
 
                     If CheckBoxAU.Checked = True Then
-                        DT.DrawLine(System.Drawing.Pens.Black, (TIME2(6) - DT.MeasureString(TIME, FONTA).Width), TIME2(7) + DT.MeasureString(TIME, FONTA).Height, CInt(TIME2(6)), TIME2(7) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, (TIME2(6) - DT.MeasureString(TIME, FONTA).Width), TIME2(7) + DT.MeasureString(TIME, FONTA).Height, TIME2(6), TIME2(7) + DT.MeasureString(TIME, FONTA).Height)
 
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, (TIME2(6) - DT.MeasureString(TIME, FONTA).Width), CInt(TIME2(7)), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, (TIME2(6) - DT.MeasureString(TIME, FONTA).Width), TIME2(7), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                 Case "左下"
-                    TIME2(8) = CInt(XXTOP) + AXXX
-                    TIME2(9) = CInt(CSng(((YYTOP + YYHEIGHT) + (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY))
+                    TIME2(8) = XXTOP + AXXX
+                    TIME2(9) = CInt(((YYTOP + YYHEIGHT) + (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     If ComboBoxA1.Text = "" Then
                         TIME = Format(DateTimePickerA.Value, "yyyy年M月d日")
@@ -428,14 +428,14 @@ Partial Public Class GOPRI
                         TIME = Format(DateTimePickerA.Value, ComboBoxA1.Text)
                     End If
 
-                    DT.DrawString(TIME, FONTA, Brushes.Black, CInt(TIME2(8)), CInt(TIME2(9)), stringFormat03)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(8), TIME2(9), stringFormat03)
 
                     If CheckBoxAU.Checked = True Then
-                        DT.DrawLine(System.Drawing.Pens.Black, CInt(TIME2(8)), TIME2(9) + DT.MeasureString(TIME, FONTA).Height, TIME2(8) + DT.MeasureString(TIME, FONTA).Width, TIME2(9) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, TIME2(8), TIME2(9) + DT.MeasureString(TIME, FONTA).Height, TIME2(8) + DT.MeasureString(TIME, FONTA).Width, TIME2(9) + DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, CInt(TIME2(8)), CInt(TIME2(9)), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, TIME2(8), TIME2(9), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
                     End If
 
             End Select
@@ -472,7 +472,7 @@ Partial Public Class GOPRI
                 ' A blank position draws like "右上". Any other unmatched text draws no page number.
                 Select Case ComboBoxB2.Text     '' ページNOの位置を指定
                     Case "" '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-                        POSITION2(0) = CInt(PAPERSIZEWIDTH - XXBOTTOM) + BXXX
+                        POSITION2(0) = PAPERSIZEWIDTH - XXBOTTOM + BXXX
                         ' The top gap is two line heights less 10. With height 15, YYTOP 100 and
                         ' BYYY 0, y = 100 - 30 + 10 = 80.
                         POSITION2(1) = CInt(YYTOP - (PN.MeasureString(CStr(BPNON), FONTB).Height * 2) + 10 + BYYY)
@@ -496,18 +496,18 @@ Partial Public Class GOPRI
 
                         ' Right corners use stringFormat02 with x as the right end. The underline
                         ' and box span from x minus the width to x.
-                        PN.DrawString(BPNN, FONTB, Brushes.Black, CInt(POSITION2(0)), CInt(POSITION2(1)), stringFormat02)
+                        PN.DrawString(BPNN, FONTB, Brushes.Black, POSITION2(0), POSITION2(1), stringFormat02)
 
                         If CheckBoxBU.Checked = True Then
-                            PN.DrawLine(System.Drawing.Pens.Black, (POSITION2(0) - PN.MeasureString(BPNN, FONTB).Width), POSITION2(1) + PN.MeasureString(BPNN, FONTB).Height, CInt(POSITION2(0)), POSITION2(1) + PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawLine(System.Drawing.Pens.Black, (POSITION2(0) - PN.MeasureString(BPNN, FONTB).Width), POSITION2(1) + PN.MeasureString(BPNN, FONTB).Height, POSITION2(0), POSITION2(1) + PN.MeasureString(BPNN, FONTB).Height)
                         End If
 
                         If CheckBoxBB.Checked = True Then
-                            PN.DrawRectangle(System.Drawing.Pens.Black, (POSITION2(0) - PN.MeasureString(BPNN, FONTB).Width), CInt(POSITION2(1)), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawRectangle(System.Drawing.Pens.Black, (POSITION2(0) - PN.MeasureString(BPNN, FONTB).Width), POSITION2(1), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
                         End If
 
                     Case "右上" '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-                        POSITION2(2) = CInt(PAPERSIZEWIDTH - XXBOTTOM) + BXXX
+                        POSITION2(2) = PAPERSIZEWIDTH - XXBOTTOM + BXXX
                         POSITION2(3) = CInt(YYTOP - (PN.MeasureString(CStr(BPNON), FONTB).Height * 2) + 10 + BYYY)
 
 
@@ -526,19 +526,19 @@ Partial Public Class GOPRI
 
                         End Select
 
-                        PN.DrawString(BPNN, FONTB, Brushes.Black, CInt(POSITION2(2)), CInt(POSITION2(3)), stringFormat02)
+                        PN.DrawString(BPNN, FONTB, Brushes.Black, POSITION2(2), POSITION2(3), stringFormat02)
 
                         If CheckBoxBU.Checked = True Then
-                            PN.DrawLine(System.Drawing.Pens.Black, (POSITION2(2) - PN.MeasureString(BPNN, FONTB).Width), POSITION2(3) + PN.MeasureString(BPNN, FONTB).Height, CInt(POSITION2(2)), POSITION2(3) + PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawLine(System.Drawing.Pens.Black, (POSITION2(2) - PN.MeasureString(BPNN, FONTB).Width), POSITION2(3) + PN.MeasureString(BPNN, FONTB).Height, POSITION2(2), POSITION2(3) + PN.MeasureString(BPNN, FONTB).Height)
                         End If
 
                         If CheckBoxBB.Checked = True Then
-                            PN.DrawRectangle(System.Drawing.Pens.Black, (POSITION2(2) - PN.MeasureString(BPNN, FONTB).Width), CInt(POSITION2(3)), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawRectangle(System.Drawing.Pens.Black, (POSITION2(2) - PN.MeasureString(BPNN, FONTB).Width), POSITION2(3), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
                         End If
 
                     Case "左上" '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                         ' Left corners anchor at XXTOP and extend rightward.
-                        POSITION2(4) = CInt(XXTOP) + BXXX
+                        POSITION2(4) = XXTOP + BXXX
                         POSITION2(5) = CInt(YYTOP - (PN.MeasureString(CStr(BPNON), FONTB).Height * 2) + 10 + BYYY)
 
 
@@ -558,19 +558,19 @@ Partial Public Class GOPRI
                         End Select
 
                         ' Left corners use stringFormat03, with x as the left edge of the text.
-                        PN.DrawString(BPNN, FONTB, Brushes.Black, CInt(POSITION2(4)), CInt(POSITION2(5)), stringFormat03)
+                        PN.DrawString(BPNN, FONTB, Brushes.Black, POSITION2(4), POSITION2(5), stringFormat03)
 
                         If CheckBoxBU.Checked = True Then
-                            PN.DrawLine(System.Drawing.Pens.Black, CInt(POSITION2(4)), POSITION2(5) + PN.MeasureString(BPNN, FONTB).Height, POSITION2(4) + PN.MeasureString(BPNN, FONTB).Width, POSITION2(5) + PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawLine(System.Drawing.Pens.Black, POSITION2(4), POSITION2(5) + PN.MeasureString(BPNN, FONTB).Height, POSITION2(4) + PN.MeasureString(BPNN, FONTB).Width, POSITION2(5) + PN.MeasureString(BPNN, FONTB).Height)
 
                         End If
 
                         If CheckBoxBB.Checked = True Then
-                            PN.DrawRectangle(System.Drawing.Pens.Black, CInt(POSITION2(4)), CInt(POSITION2(5)), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawRectangle(System.Drawing.Pens.Black, POSITION2(4), POSITION2(5), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
                         End If
 
                     Case "右下" '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-                        POSITION2(6) = CInt(PAPERSIZEWIDTH - XXBOTTOM) + BXXX
+                        POSITION2(6) = PAPERSIZEWIDTH - XXBOTTOM + BXXX
                         ' Below the frame, the offset is two line heights less 10. With YYTOP 100,
                         ' YYHEIGHT 600 and height 15, y = 700 + 20 = 720.
                         POSITION2(7) = CInt((YYTOP + YYHEIGHT) + ((PN.MeasureString(CStr(BPNON), FONTB).Height * 2) - 10) + BYYY)
@@ -590,22 +590,22 @@ Partial Public Class GOPRI
 
                         End Select
 
-                        PN.DrawString(BPNN, FONTB, Brushes.Black, CInt(POSITION2(6)), CInt(POSITION2(7)), stringFormat02)
+                        PN.DrawString(BPNN, FONTB, Brushes.Black, POSITION2(6), POSITION2(7), stringFormat02)
 
                         If CheckBoxBU.Checked = True Then
-                            PN.DrawLine(System.Drawing.Pens.Black, (POSITION2(6) - PN.MeasureString(BPNN, FONTB).Width), POSITION2(7) + PN.MeasureString(BPNN, FONTB).Height, CInt(POSITION2(6)), POSITION2(7) + PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawLine(System.Drawing.Pens.Black, (POSITION2(6) - PN.MeasureString(BPNN, FONTB).Width), POSITION2(7) + PN.MeasureString(BPNN, FONTB).Height, POSITION2(6), POSITION2(7) + PN.MeasureString(BPNN, FONTB).Height)
 
                         End If
 
                         If CheckBoxBB.Checked = True Then
 
-                            PN.DrawRectangle(System.Drawing.Pens.Black, (POSITION2(6) - PN.MeasureString(BPNN, FONTB).Width), CInt(POSITION2(7)), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawRectangle(System.Drawing.Pens.Black, (POSITION2(6) - PN.MeasureString(BPNN, FONTB).Width), POSITION2(7), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
                         End If
 
                     Case "左下" '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                         ' Lower left uses the same x as upper left and the same y rule as lower
                         ' right.
-                        POSITION2(8) = CInt(XXTOP) + BXXX
+                        POSITION2(8) = XXTOP + BXXX
 
                         POSITION2(9) = CInt((YYTOP + YYHEIGHT) + ((PN.MeasureString(CStr(BPNON), FONTB).Height * 2) - 10) + BYYY)
                         Select Case ComboBoxB1.Text
@@ -623,14 +623,14 @@ Partial Public Class GOPRI
 
                         End Select
 
-                        PN.DrawString(BPNN, FONTB, Brushes.Black, CInt(POSITION2(8)), CInt(POSITION2(9)), stringFormat03)
+                        PN.DrawString(BPNN, FONTB, Brushes.Black, POSITION2(8), POSITION2(9), stringFormat03)
 
                         If CheckBoxBU.Checked = True Then
-                            PN.DrawLine(System.Drawing.Pens.Black, CInt(POSITION2(8)), POSITION2(9) + PN.MeasureString(BPNN, FONTB).Height, POSITION2(8) + PN.MeasureString(BPNN, FONTB).Width, POSITION2(9) + PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawLine(System.Drawing.Pens.Black, POSITION2(8), POSITION2(9) + PN.MeasureString(BPNN, FONTB).Height, POSITION2(8) + PN.MeasureString(BPNN, FONTB).Width, POSITION2(9) + PN.MeasureString(BPNN, FONTB).Height)
                         End If
 
                         If CheckBoxBB.Checked = True Then
-                            PN.DrawRectangle(System.Drawing.Pens.Black, CInt(POSITION2(8)), CInt(POSITION2(9)), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
+                            PN.DrawRectangle(System.Drawing.Pens.Black, POSITION2(8), POSITION2(9), PN.MeasureString(BPNN, FONTB).Width, PN.MeasureString(BPNN, FONTB).Height)
                         End If
 
                 End Select
