@@ -15,9 +15,9 @@ Public Class Form4
             End If
         End If
         Call TextBoxCls()
-        ' LabelCls runs before the loop below reads record 4 into D(1). The unit labels therefore
+        ' LabelUnits runs before the loop below reads record 4 into D(1). The unit labels therefore
         ' follow D(1) as it was already held in memory.
-        Call LabelCls()
+        Call LabelUnits()
         ' D(0..32) come from records 3..35. D(1) is among them and selects the unit system (1 =
         ' tf, 2 = kN) for the labels and for the upper-limit warnings on save.
         For I = 0 To 32
@@ -952,7 +952,7 @@ Public Class Form4
     ''' Only the six unit-bearing labels change here. They have no designer text, so with D(1) other
     ''' than 1 or 2 they stay blank on first show.
     ''' </summary>
-    Private Sub LabelCls()
+    Private Sub LabelUnits()
         Select Case D(1)
             Case Is = 1
                 Label311.Text = " 背面土の単位重量　     ：γ1(tf/m3)"

@@ -6,21 +6,21 @@ Partial Public Class GOPRI
     '    *************************************************************
 
     Private Sub PrintDocument23_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument23.PrintPage
-        ' PNO counts printed pages and is raised once per PrintPage event, before PageNomber draws
+        ' PNO counts printed pages and is raised once per PrintPage event, before PageNumber draws
         ' it. HasMorePages is never set here, so the print job ends after this page.
         PNO = PNO + 1
         Call PrintArea(e.Graphics)      '罫線位置設定
         Call GridLine(e.Graphics)       '罫線書き込み
         Call DateTime(e.Graphics)       '作成年月日書き込み
-        Call PageNomber(e.Graphics)     'ページ番号書き込み
-        Call PageFootor(e.Graphics)     'フッター書き込み
+        Call PageNumber(e.Graphics)     'ページ番号書き込み
+        Call PageFooter(e.Graphics)     'フッター書き込み
         'タイトル書込み
         With e.Graphics
             Call PrintArea(e.Graphics)      '罫線位置設定
             Call GridLine(e.Graphics)       '罫線書き込み
             Call DateTime(e.Graphics)       '作成年月日書き込み
-            Call PageNomber(e.Graphics)     'ページ番号書き込み
-            Call PageFootor(e.Graphics)     'フッター書き込み
+            Call PageNumber(e.Graphics)     'ページ番号書き込み
+            Call PageFooter(e.Graphics)     'フッター書き込み
             ' Str puts a leading space before a non-negative number. This page number is drawn at
             ' a fixed spot (20, 1100) that does not depend on J, so it stays put when the figure
             ' or table moves.

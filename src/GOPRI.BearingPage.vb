@@ -9,14 +9,14 @@ Partial Public Class GOPRI
     ''' </summary>
     Private Sub PrintDocument10_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument10.PrintPage
 
-        ' PNO is advanced before PageNomber draws it, so each PrintPage call prints the next
+        ' PNO is advanced before PageNumber draws it, so each PrintPage call prints the next
         ' number. Reprinting without resetting PNO continues the count.
         PNO += 1        '頁番号 = PNO
         Call PrintArea(e.Graphics)          '用紙設定
         Call GridLine(e.Graphics)           '罫線
         Call DateTime(e.Graphics)           '日付
-        Call PageNomber(e.Graphics)         ' 頁
-        Call PageFootor(e.Graphics)         '頁下部
+        Call PageNumber(e.Graphics)         ' 頁
+        Call PageFooter(e.Graphics)         '頁下部
 
         '建柱位置図
         With e.Graphics

@@ -13,8 +13,8 @@ Partial Public Class GOPRI
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)
         Call DateTime(e.Graphics)
-        Call PageNomber(e.Graphics)
-        Call PageFootor(e.Graphics)
+        Call PageNumber(e.Graphics)
+        Call PageFooter(e.Graphics)
 
         Dim g As Graphics = e.Graphics
         Dim sizF As SizeF

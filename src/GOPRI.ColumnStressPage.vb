@@ -13,8 +13,8 @@ Partial Public Class GOPRI
         PrintArea(e.Graphics)
         GridLine(e.Graphics)
         DateTime(e.Graphics)
-        PageNomber(e.Graphics)
-        PageFootor(e.Graphics)
+        PageNumber(e.Graphics)
+        PageFooter(e.Graphics)
         With e.Graphics
             ' Str puts a leading space before a non-negative number.
             .DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)

@@ -13,8 +13,8 @@ Partial Public Class GOPRI
         PrintArea(e.Graphics)
         GridLine(e.Graphics)
         DateTime(e.Graphics)
-        PageNomber(e.Graphics)
-        PageFootor(e.Graphics)
+        PageNumber(e.Graphics)
+        PageFooter(e.Graphics)
 
 
         With e.Graphics

@@ -36,8 +36,8 @@ Partial Public Class GOPRI
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)
         Call DateTime(e.Graphics)
-        Call PageNomber(e.Graphics)
-        Call PageFootor(e.Graphics)
+        Call PageNumber(e.Graphics)
+        Call PageFooter(e.Graphics)
         ' Str puts a leading space before a non-negative number. The position is absolute and is
         ' not taken from the margins.
         p.DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)
@@ -193,7 +193,7 @@ Partial Public Class GOPRI
                 ' WOODNO is set just before each WOOD call, and WOODNAME is read right after it.
                 ' Keep the three in this order so each group prints its own species.
                 WOODNO = D(100)
-                Call WOOD()
+                Call Wood()
 
                 p.DrawString(WOODNAME, FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 1)
                 p.DrawString("長    さ", FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 2)
@@ -210,7 +210,7 @@ Partial Public Class GOPRI
 
                 p.DrawString("杭　　木", FONTAP, Brushes.Black, (VIEWX(1) + VIEWX(2)) / 2, Y5 + (Y2 * 6) - 8, stringFormat01)
                 WOODNO = D(103)
-                Call WOOD()
+                Call Wood()
                 p.DrawString(WOODNAME, FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 4)
                 p.DrawString("杭　　長", FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 5)
                 p.DrawString("Ｈ", FONTAP, Brushes.Black, (VIEWX(3) + VIEWX(4)) / 2, Y5 + Y2 * 5, stringFormat01)
@@ -228,7 +228,7 @@ Partial Public Class GOPRI
                 p.DrawString(PR(109), FONTAP, Brushes.Black, VIEWX(6) - 8, Y5 + Y2 * 7, stringFormat02)
                 p.DrawString("横　　木", FONTAP, Brushes.Black, (VIEWX(1) + VIEWX(2)) / 2, Y5 + Y2 * 9, stringFormat01)
                 WOODNO = D(107)
-                Call WOOD()
+                Call Wood()
                 p.DrawString(WOODNAME, FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 8)
                 p.DrawString("長    さ", FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 9)
                 p.DrawString("ｌ", FONTAP, Brushes.Black, (VIEWX(3) + VIEWX(4)) / 2, Y5 + Y2 * 9, stringFormat01)
@@ -243,7 +243,7 @@ Partial Public Class GOPRI
             Case 2
                 p.DrawString("柱　　木", FONTAP, Brushes.Black, (VIEWX(1) + VIEWX(2)) / 2, Y5 + Y2 * 2, stringFormat01)
                 WOODNO = D(130)
-                Call WOOD()
+                Call Wood()
                 p.DrawString("材    種： " & WOODNAME, FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 1)
                 p.DrawString("長     さ", FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 2)
                 p.DrawString("Ｌ", FONTAP, Brushes.Black, (VIEWX(3) + VIEWX(4)) / 2, Y5 + Y2 * 2, stringFormat01)
@@ -257,7 +257,7 @@ Partial Public Class GOPRI
 
                 p.DrawString("貫　　木", FONTAP, Brushes.Black, (VIEWX(1) + VIEWX(2)) / 2, Y5 + Y2 * 5, stringFormat01)
                 WOODNO = D(133)
-                Call WOOD()
+                Call Wood()
                 p.DrawString("材    種： " & WOODNAME, FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 4)
                 p.DrawString("長     さ", FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 5)
                 p.DrawString("Ｌ", FONTAP, Brushes.Black, (VIEWX(3) + VIEWX(4)) / 2, Y5 + Y2 * 5, stringFormat01)
@@ -273,7 +273,7 @@ Partial Public Class GOPRI
                 ' units.
                 p.DrawString("敷 成 木", FONTAP, Brushes.Black, (VIEWX(1) + VIEWX(2)) / 2, (Y5 + Y2 * 8) + 12, stringFormat01)
                 WOODNO = D(136)
-                Call WOOD()
+                Call Wood()
                 p.DrawString("材    種： " & WOODNAME, FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 7)
                 p.DrawString("長     さ", FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 8)
                 p.DrawString("Ｌ", FONTAP, Brushes.Black, (VIEWX(3) + VIEWX(4)) / 2, Y5 + Y2 * 8, stringFormat01)
@@ -292,7 +292,7 @@ Partial Public Class GOPRI
 
                 p.DrawString("立 成 木", FONTAP, Brushes.Black, (VIEWX(1) + VIEWX(2)) / 2, (Y5 + Y2 * 12) + 12, stringFormat01)
                 WOODNO = D(139)
-                Call WOOD()
+                Call Wood()
 
                 p.DrawString("材    種： " & WOODNAME, FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 11)
                 p.DrawString("長     さ", FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 12)
@@ -313,7 +313,7 @@ Partial Public Class GOPRI
             Case 3
                 p.DrawString("杭　　木", FONTAP, Brushes.Black, (VIEWX(1) + VIEWX(2)) / 2, Y5 + Y2 * 2, stringFormat01)
                 WOODNO = D(180)
-                Call WOOD()
+                Call Wood()
                 p.DrawString(WOODNAME, FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 1)
 
                 p.DrawString("長    さ", FONTAP, Brushes.Black, VIEWX(2) + 8, Y5 + Y2 * 2)

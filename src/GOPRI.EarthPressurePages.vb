@@ -10,7 +10,7 @@ Partial Public Class GOPRI
     Private Sub PrintDocument2_PrintPage(ByVal sender As Object, _
                                 ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
                                 Handles PrintDocument2.PrintPage
-        ' PNO is increased before PageNomber runs, so the number it draws is the one for this
+        ' PNO is increased before PageNumber runs, so the number it draws is the one for this
         ' page; each PrintPage call counts exactly one page.
         PNO = PNO + 1
 
@@ -20,8 +20,8 @@ Partial Public Class GOPRI
         ' over them.
         GridLine(e.Graphics)
         DateTime(e.Graphics)
-        PageNomber(e.Graphics)
-        PageFootor(e.Graphics)
+        PageNumber(e.Graphics)
+        PageFooter(e.Graphics)
 
         With e.Graphics
             'タイトルの描画
@@ -194,8 +194,8 @@ Partial Public Class GOPRI
         PrintArea(e.Graphics)
         GridLine(e.Graphics)
         DateTime(e.Graphics)
-        PageNomber(e.Graphics)
-        PageFootor(e.Graphics)
+        PageNumber(e.Graphics)
+        PageFooter(e.Graphics)
 
         With e.Graphics
             'タイトルの描画

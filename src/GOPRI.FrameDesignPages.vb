@@ -24,8 +24,8 @@ Partial Public Class GOPRI
             PrintArea(e.Graphics) '用紙サイズを描く
             GridLine(e.Graphics) '罫線を描く
             DateTime(e.Graphics) '日付け時間を描く
-            PageNomber(e.Graphics) 'ページナンバーを描く
-            PageFootor(e.Graphics) 'ページやフッターを描く
+            PageNumber(e.Graphics) 'ページナンバーを描く
+            PageFooter(e.Graphics) 'ページやフッターを描く
 
             'Ｈ２.５ 前のページまでの印刷枚数
             'Ｈ７　一連番号
@@ -142,8 +142,8 @@ Partial Public Class GOPRI
             PrintArea(e.Graphics) '用紙サイズを描く
             GridLine(e.Graphics) '罫線を描く
             DateTime(e.Graphics) '日付け時間を描く
-            PageNomber(e.Graphics) 'ページナンバーを描く
-            PageFootor(e.Graphics) 'ページやフッターを描く
+            PageNumber(e.Graphics) 'ページナンバーを描く
+            PageFooter(e.Graphics) 'ページやフッターを描く
 
             'Ｈ２.５ 前のページまでの印刷枚数
             'Ｈ７　一連番号

@@ -9,8 +9,8 @@ Partial Public Class GOPRI
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)
         Call DateTime(e.Graphics)
-        Call PageNomber(e.Graphics)
-        Call PageFootor(e.Graphics)
+        Call PageNumber(e.Graphics)
+        Call PageFooter(e.Graphics)
 
         With e.Graphics
             .DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)

@@ -113,7 +113,7 @@ Partial Public Class GOPRI
     End Sub
 
     '===============
-    ' 　　流星作図
+    ' 　　立成木作図
     '===============
     Private Sub RYUSEI(ByVal GR_LINE As System.Drawing.Graphics)
         XMAX = X(22) - X(21)

@@ -11,7 +11,7 @@ Partial Public Class GOPRI
     ' 印刷イベント
     '----------------------------
     Private Sub PrintDocument9_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument9.PrintPage
-        ' PNO is bumped before PageNomber is called, so this page uses the new count.
+        ' PNO is bumped before PageNumber is called, so this page uses the new count.
         PNO = PNO + 1
 
         Call PrintArea(e.Graphics) ' 印刷範囲
@@ -19,8 +19,8 @@ Partial Public Class GOPRI
 
         Call DateTime(e.Graphics)
 
-        Call PageNomber(e.Graphics)
-        Call PageFootor(e.Graphics) ' Ｅ・Ｎ・Ｄ
+        Call PageNumber(e.Graphics)
+        Call PageFooter(e.Graphics) ' Ｅ・Ｎ・Ｄ
 
         With e.Graphics
             .DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)

@@ -43,7 +43,7 @@ Partial Public Class GOPRI
     End Sub
 
     '' --------------------------
-    '' NumericUpDowm        
+    '' NumericUpDown        
     '' --------------------------
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
         ' PageSet reruns on every change of the value, including steps of the arrow keys.
@@ -85,7 +85,7 @@ Partial Public Class GOPRI
     Private Sub GOPRI_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click, PrintPreviewControl1.Click
         ''////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
 
-        '' PrintDocument1のデフォルトのページ設定をfu併せる
+        '' PrintDocument1のデフォルトのページ設定を合わせる
         Try
             ' This handler serves clicks on both the form and the preview control. Only these
             ' three documents get the settings here.
@@ -103,7 +103,7 @@ Partial Public Class GOPRI
     ''////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
     Private Sub ButtonA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonA.Click
 
-        '' PrintDocument1のデフォルトのページ設定をfu併せる
+        '' PrintDocument1のデフォルトのページ設定を合わせる
         Try
             ' Only three documents are updated here, while ButtonB and ButtonC update the full
             ' list of twenty-one. Add a new document to every list that should follow
@@ -121,7 +121,7 @@ Partial Public Class GOPRI
 
     ''////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
     Private Sub ButtonB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonB.Click
-        '' PrintDocument1のデフォルトのページ設定をfu併せる
+        '' PrintDocument1のデフォルトのページ設定を合わせる
         Try
             ' Keep this list the same as the one in ButtonC_Click, so that both buttons leave
             ' every document on the same settings.
@@ -252,7 +252,7 @@ Partial Public Class GOPRI
         End Try
 
 
-        ' PrintDocument1のデフォルトのページ設定をfuagene合わせる
+        ' PrintDocument1のデフォルトのページ設定を合わせる
         Try
             ' The FontDialog result is not checked, so PageSet runs after Cancel too.
             Call PageSet()
@@ -291,12 +291,12 @@ Partial Public Class GOPRI
     Private Sub DateTime(ByVal DT As Graphics)
 
         Dim TIME As String                   '' DAT 文字列で操作した時の格納場所
-        Dim TIME2() As Integer               '' カウント用
+        Dim POSITION1() As Integer           '' 表示位置
 
         With DT
             ' Ten slots, 0 to 9, give each corner its own x,y pair: 0-1 blank, 2-3 upper right,
             ' 4-5 upper left, 6-7 lower right, 8-9 lower left.
-            ReDim TIME2(9)
+            ReDim POSITION1(9)
 
             If CheckBoxAS.Checked = True Then            '' チェックが入っている場合の処理
                 ' The offsets apply only while CheckBoxAS is checked. CInt rounds halves to even,
@@ -320,11 +320,11 @@ Partial Public Class GOPRI
                 Case ""
                     ' Right corners anchor at PAPERSIZEWIDTH - XXBOTTOM. For example 827 - 40 =
                     ' 787, plus AXXX.
-                    TIME2(0) = PAPERSIZEWIDTH - XXBOTTOM + AXXX
+                    POSITION1(0) = PAPERSIZEWIDTH - XXBOTTOM + AXXX
                     ' The gap is three line heights measured on CStr of the picker value, not on
                     ' the formatted text. With a height of 20, YYTOP 100 and AYYY 0, y = 100 - 60
                     ' = 40.
-                    TIME2(1) = CInt((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
+                    POSITION1(1) = CInt((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     ' A blank format falls back to year, month and day in the Japanese style.
                     If ComboBoxA1.Text = "" Then
@@ -339,23 +339,23 @@ Partial Public Class GOPRI
                     ' Right corners use stringFormat02. The underline and box below run from x
                     ' minus the text width up to x, so they line up only while stringFormat02 ends
                     ' the text at x.
-                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(0), TIME2(1), stringFormat02)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, POSITION1(0), POSITION1(1), stringFormat02)
 
                     If CheckBoxAU.Checked = True Then
                         ' The underline sits one text height below y, which is the bottom edge of
                         ' the box.
-                        DT.DrawLine(System.Drawing.Pens.Black, (TIME2(0) - DT.MeasureString(TIME, FONTA).Width), TIME2(1) + DT.MeasureString(TIME, FONTA).Height, TIME2(0), TIME2(1) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, (POSITION1(0) - DT.MeasureString(TIME, FONTA).Width), POSITION1(1) + DT.MeasureString(TIME, FONTA).Height, POSITION1(0), POSITION1(1) + DT.MeasureString(TIME, FONTA).Height)
 
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, (TIME2(0) - DT.MeasureString(TIME, FONTA).Width), TIME2(1), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, (POSITION1(0) - DT.MeasureString(TIME, FONTA).Width), POSITION1(1), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
 
                     End If
 
                 Case "右上"
-                    TIME2(2) = PAPERSIZEWIDTH - XXBOTTOM + AXXX
-                    TIME2(3) = CInt((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
+                    POSITION1(2) = PAPERSIZEWIDTH - XXBOTTOM + AXXX
+                    POSITION1(3) = CInt((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     If ComboBoxA1.Text = "" Then
                         TIME = Format(DateTimePickerA.Value, "yyyy年M月d日")
@@ -363,21 +363,21 @@ Partial Public Class GOPRI
                         TIME = Format(DateTimePickerA.Value, ComboBoxA1.Text)
                     End If
 
-                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(2), TIME2(3), stringFormat02)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, POSITION1(2), POSITION1(3), stringFormat02)
 
                     If CheckBoxAU.Checked = True Then
-                        DT.DrawLine(System.Drawing.Pens.Black, (TIME2(2) - DT.MeasureString(TIME, FONTA).Width), TIME2(3) + DT.MeasureString(TIME, FONTA).Height, TIME2(2), TIME2(3) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, (POSITION1(2) - DT.MeasureString(TIME, FONTA).Width), POSITION1(3) + DT.MeasureString(TIME, FONTA).Height, POSITION1(2), POSITION1(3) + DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, (TIME2(2) - DT.MeasureString(TIME, FONTA).Width), TIME2(3), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, (POSITION1(2) - DT.MeasureString(TIME, FONTA).Width), POSITION1(3), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                 Case "左上"
                     ' Left corners anchor at XXTOP, and their underline and box run rightward from
                     ' x.
-                    TIME2(4) = XXTOP + AXXX
-                    TIME2(5) = CInt((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
+                    POSITION1(4) = XXTOP + AXXX
+                    POSITION1(5) = CInt((YYTOP - (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     If ComboBoxA1.Text = "" Then
                         TIME = Format(DateTimePickerA.Value, "yyyy年M月d日")
@@ -386,41 +386,41 @@ Partial Public Class GOPRI
                     End If
 
                     ' Left corners use stringFormat03, with x as the left edge of the text.
-                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(4), TIME2(5), stringFormat03)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, POSITION1(4), POSITION1(5), stringFormat03)
 
                     If CheckBoxAU.Checked = True Then
-                        DT.DrawLine(System.Drawing.Pens.Black, TIME2(4), TIME2(5) + DT.MeasureString(TIME, FONTA).Height, TIME2(4) + DT.MeasureString(TIME, FONTA).Width, TIME2(5) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, POSITION1(4), POSITION1(5) + DT.MeasureString(TIME, FONTA).Height, POSITION1(4) + DT.MeasureString(TIME, FONTA).Width, POSITION1(5) + DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, TIME2(4), TIME2(5), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, POSITION1(4), POSITION1(5), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                 Case "右下"
-                    TIME2(6) = PAPERSIZEWIDTH - XXBOTTOM + AXXX
+                    POSITION1(6) = PAPERSIZEWIDTH - XXBOTTOM + AXXX
                     ' Bottom corners sit three line heights below the frame bottom. With YYTOP
                     ' 100, YYHEIGHT 600 and height 20, y = 700 + 60 = 760.
-                    TIME2(7) = CInt(((YYTOP + YYHEIGHT) + (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
+                    POSITION1(7) = CInt(((YYTOP + YYHEIGHT) + (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     If ComboBoxA1.Text = "" Then
                         TIME = Format(DateTimePickerA.Value, "yyyy年M月d日")
                     Else
                         TIME = Format(DateTimePickerA.Value, ComboBoxA1.Text)
                     End If
-                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(6), TIME2(7), stringFormat02)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, POSITION1(6), POSITION1(7), stringFormat02)
 
                     If CheckBoxAU.Checked = True Then
-                        DT.DrawLine(System.Drawing.Pens.Black, (TIME2(6) - DT.MeasureString(TIME, FONTA).Width), TIME2(7) + DT.MeasureString(TIME, FONTA).Height, TIME2(6), TIME2(7) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, (POSITION1(6) - DT.MeasureString(TIME, FONTA).Width), POSITION1(7) + DT.MeasureString(TIME, FONTA).Height, POSITION1(6), POSITION1(7) + DT.MeasureString(TIME, FONTA).Height)
 
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, (TIME2(6) - DT.MeasureString(TIME, FONTA).Width), TIME2(7), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, (POSITION1(6) - DT.MeasureString(TIME, FONTA).Width), POSITION1(7), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                 Case "左下"
-                    TIME2(8) = XXTOP + AXXX
-                    TIME2(9) = CInt(((YYTOP + YYHEIGHT) + (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
+                    POSITION1(8) = XXTOP + AXXX
+                    POSITION1(9) = CInt(((YYTOP + YYHEIGHT) + (DT.MeasureString(CStr(DateTimePickerA.Value), FONTA).Height * 3)) + AYYY)
 
                     If ComboBoxA1.Text = "" Then
                         TIME = Format(DateTimePickerA.Value, "yyyy年M月d日")
@@ -428,14 +428,14 @@ Partial Public Class GOPRI
                         TIME = Format(DateTimePickerA.Value, ComboBoxA1.Text)
                     End If
 
-                    DT.DrawString(TIME, FONTA, Brushes.Black, TIME2(8), TIME2(9), stringFormat03)
+                    DT.DrawString(TIME, FONTA, Brushes.Black, POSITION1(8), POSITION1(9), stringFormat03)
 
                     If CheckBoxAU.Checked = True Then
-                        DT.DrawLine(System.Drawing.Pens.Black, TIME2(8), TIME2(9) + DT.MeasureString(TIME, FONTA).Height, TIME2(8) + DT.MeasureString(TIME, FONTA).Width, TIME2(9) + DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawLine(System.Drawing.Pens.Black, POSITION1(8), POSITION1(9) + DT.MeasureString(TIME, FONTA).Height, POSITION1(8) + DT.MeasureString(TIME, FONTA).Width, POSITION1(9) + DT.MeasureString(TIME, FONTA).Height)
                     End If
 
                     If CheckBoxAB.Checked = True Then
-                        DT.DrawRectangle(System.Drawing.Pens.Black, TIME2(8), TIME2(9), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
+                        DT.DrawRectangle(System.Drawing.Pens.Black, POSITION1(8), POSITION1(9), DT.MeasureString(TIME, FONTA).Width, DT.MeasureString(TIME, FONTA).Height)
                     End If
 
             End Select
@@ -445,13 +445,13 @@ Partial Public Class GOPRI
     End Sub
 
     ''////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
-    Private Sub PageNomber(ByVal PN As Graphics)
+    Private Sub PageNumber(ByVal PN As Graphics)
 
         Dim BPNN As String                   '' ページＮｏ　文字列で操作した時の格納場所
-        Dim POSITION2() As Integer           '' カウント用
+        Dim POSITION2() As Integer           '' 表示位置
 
         With PN
-            ' Ten slots, 0 to 9, give each corner its own pair, in the same layout as TIME2 in
+            ' Ten slots, 0 to 9, give each corner its own pair, in the same layout as POSITION1 in
             ' DateTime.
             ReDim POSITION2(9)
             If CheckBoxBS.Checked = True Then            '' チェックが入っている場合の処理

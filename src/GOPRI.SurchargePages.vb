@@ -18,8 +18,8 @@ Partial Public Class GOPRI
 		Call PrintArea(e.Graphics)
 		Call GridLine(e.Graphics)
 		Call DateTime(e.Graphics)
-		Call PageNomber(e.Graphics)
-		Call PageFootor(e.Graphics)
+		Call PageNumber(e.Graphics)
+		Call PageFooter(e.Graphics)
 
 
 		G.DrawString(VB.Str(BPNON), Me.FONTAP, Brushes.Black, 20, 1100)
@@ -170,8 +170,8 @@ Partial Public Class GOPRI
 		Call PrintArea(e.Graphics)
 		Call GridLine(e.Graphics)
 		Call DateTime(e.Graphics)
-		Call PageNomber(e.Graphics)
-		Call PageFootor(e.Graphics)
+		Call PageNumber(e.Graphics)
+		Call PageFooter(e.Graphics)
 
 
 		G.DrawString(VB.Str(BPNON), Me.FONTAP, Brushes.Black, 20, 1100)

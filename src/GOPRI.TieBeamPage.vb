@@ -13,8 +13,8 @@ Partial Public Class GOPRI
 		Call PrintArea(e.Graphics)
 		Call GridLine(e.Graphics)
 		Call DateTime(e.Graphics)
-		Call PageNomber(e.Graphics)
-		Call PageFootor(e.Graphics)
+		Call PageNumber(e.Graphics)
+		Call PageFooter(e.Graphics)
 		e.Graphics.DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)
 		X5 = 188 : Y5 = 100
 		e.Graphics.DrawString("　　4.　下部水平材（貫木）の設計", FONTAP, Brushes.Black, 116, Y5)

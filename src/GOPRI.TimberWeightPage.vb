@@ -16,8 +16,8 @@ Partial Public Class GOPRI
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)
         Call DateTime(e.Graphics)
-        Call PageNomber(e.Graphics)
-        Call PageFootor(e.Graphics)
+        Call PageNumber(e.Graphics)
+        Call PageFooter(e.Graphics)
         With e.Graphics
             .DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)
             ' X5 is the left edge of each formula, and Y5 is the top of the current block.

@@ -10,7 +10,7 @@ Partial Public Class GOPRI
     Private Sub PrintDocument15_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument15.PrintPage
         Dim DS As SizeF
 
-        ' PNO is raised before PageNomber runs, so the number drawn belongs to this page.
+        ' PNO is raised before PageNumber runs, so the number drawn belongs to this page.
         PNO = PNO + 1
 
         '用紙の中の印字範囲
@@ -20,9 +20,9 @@ Partial Public Class GOPRI
         '右上 年月日を表示
         DateTime(e.Graphics)
         'ページナンバー
-        PageNomber(e.Graphics)
+        PageNumber(e.Graphics)
         'ページフッダー
-        PageFootor(e.Graphics)
+        PageFooter(e.Graphics)
         With e.Graphics
 
             ' Str adds a leading space before a non-negative number.

@@ -18,8 +18,8 @@ Partial Public Class GOPRI
         Call PrintArea(e.Graphics)   '罫線印刷サブルーチンコール
         Call GridLine(e.Graphics)    '方眼紙印刷サブルーチンコール
         Call DateTime(e.Graphics)    '日付プリントサブルーチンコール
-        Call PageNomber(e.Graphics)  '頁番号印刷サブルーチンコール
-        Call PageFootor(e.Graphics)  '頁数印刷サブルーチンコール
+        Call PageNumber(e.Graphics)  '頁番号印刷サブルーチンコール
+        Call PageFooter(e.Graphics)  '頁数印刷サブルーチンコール
         With e.Graphics
             ' Str puts a leading space before a non-negative number.
             .DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)    '文字列印刷
