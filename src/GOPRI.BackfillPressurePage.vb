@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Imports System.Math
-Imports System.Data.OleDb
 Partial Public Class GOPRI
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,4 @@
 Imports System.Drawing.Printing
-Imports System.Drawing.Imaging
-Imports System.Runtime.InteropServices
 Imports System.Windows.Forms
 
 Partial Public Class GOPRI

@@ -2,7 +2,6 @@ Imports Microsoft.VisualBasic.Interaction
 Imports Microsoft.VisualBasic.Strings
 Imports Microsoft.VisualBasic
 Imports System.Math
-Imports Microsoft.Win32
 Imports System.Drawing.Printing
 Imports System.Drawing.Drawing2D
 Partial Public Class GOPRI

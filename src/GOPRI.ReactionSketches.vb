@@ -1,11 +1,9 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
 Imports System
 Imports System.Drawing
 Imports System.Drawing.Graphics
 Imports System.Drawing.Drawing2D
-Imports Microsoft.VisualBasic.FileIO
 Partial Public Class GOPRI
     Inherits System.Windows.Forms.Form
 #Region "Windows フォーム デザイナで生成されたコード"

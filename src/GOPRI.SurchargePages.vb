@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-Imports Microsoft.Win32
 Imports System.Drawing.Printing
 Imports System.Drawing.Drawing2D
 

@@ -1,9 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports VB = Microsoft.VisualBasic
-Imports Microsoft.Win32
-
 Partial Public Class GOPRI
 	Inherits System.Windows.Forms.Form
 	
