@@ -40,26 +40,26 @@ Partial Public Class GOPRI
             Y5 = 330
             ' LINE1 to LINE4 set the columns for the parameter rows: label width, symbol width,
             ' value width, unit width.
-            Dim XXX, ZZZ, WWW As SizeF
-            Dim YYY As Single
-            XXX = .MeasureString("背面土と壁体丸太面との摩擦角   ", FONTAP)
-            LINE1 = XXX.Width
-            XXX = .MeasureString("ｑ ＝ ", FONTAP)
-            LINE2 = XXX.Width
-            XXX = .MeasureString(PTEXT(10), FONTAP)
-            YYY = XXX.Width
-            ZZZ = .MeasureString(PTEXT(3), FONTAP)
+            Dim size As SizeF
+            Dim F As Single
+            size = .MeasureString("背面土と壁体丸太面との摩擦角   ", FONTAP)
+            LINE1 = size.Width
+            size = .MeasureString("ｑ ＝ ", FONTAP)
+            LINE2 = size.Width
+            size = .MeasureString(PTEXT(10), FONTAP)
+            F = size.Width
+            size = .MeasureString(PTEXT(3), FONTAP)
             ' The value column takes the wider of PTEXT(10) and PTEXT(3), plus 12. For widths of
             ' 40 and 30 it is 52.
-            If YYY > ZZZ.Width Then
-                WWW = .MeasureString(PTEXT(10), FONTAP)
-                LINE3 = WWW.Width + 12
+            If F > size.Width Then
+                size = .MeasureString(PTEXT(10), FONTAP)
+                LINE3 = size.Width + 12
             Else
-                XXX = .MeasureString(PTEXT(3), FONTAP)
-                LINE3 = XXX.Width + 12
+                size = .MeasureString(PTEXT(3), FONTAP)
+                LINE3 = size.Width + 12
             End If
-            XXX = .MeasureString(BSE2, FONTAP)
-            LINE4 = XXX.Width
+            size = .MeasureString(BSE2, FONTAP)
+            LINE4 = size.Width
             .DrawString("背面土の単位体積重量", FONTAP, Brushes.Black, X5, Y5)
             ' Symbol and value are drawn with stringFormat02, and the unit is drawn without it at
             ' the same x as the value.
@@ -89,14 +89,14 @@ Partial Public Class GOPRI
             .DrawString("土圧力", FONTAP, Brushes.Black, 116, Y5 + 56)
             ' LINE1 to LINE3 are measured again for the formula block, which changes their meaning
             ' until they are measured again.
-            XXX = .MeasureString("　Ｐγh", FONTAP)
-            LINE1 = XXX.Width
-            XXX = .MeasureString("＝ １／２・γ・ＫA・Ｈ ", FONTAP)
-            LINE2 = XXX.Width
+            size = .MeasureString("　Ｐγh", FONTAP)
+            LINE1 = size.Width
+            size = .MeasureString("＝ １／２・γ・ＫA・Ｈ ", FONTAP)
+            LINE2 = size.Width
             ' This must be the same string as the one drawn below. The squared sign is placed at
             ' its measured end, after PTEXT(0).
-            XXX = .MeasureString("＝ 1/2 ×" & PTEXT(12) & " ×" & PR(301) & " ×" & PTEXT(0), FONTAP)
-            LINE3 = XXX.Width
+            size = .MeasureString("＝ 1/2 ×" & PTEXT(12) & " ×" & PR(301) & " ×" & PTEXT(0), FONTAP)
+            LINE3 = size.Width
             .DrawString("Ｐγ", FONTAP, Brushes.Black, X5 + LINE1, Y5 + 56, stringFormat02)
             .DrawString("＝ １／２・γ・ＫA・Ｈ", FONTAP, Brushes.Black, X5 + LINE1, Y5 + 56)
             .DrawString("2", FONTMP, Brushes.Black, X5 + LINE1 + LINE2, Y5 + 53)
@@ -147,22 +147,22 @@ Partial Public Class GOPRI
             Y5 = Y5 + 368
 
             '背面土の粘着力
-            XXX = .MeasureString("背面土と壁体丸太面との摩擦角   ", FONTAP)
-            LINE1 = XXX.Width
-            XXX = .MeasureString("ｑ ＝ ", FONTAP)
-            LINE2 = XXX.Width
-            XXX = .MeasureString(PTEXT(10), FONTAP)
-            YYY = XXX.Width
-            ZZZ = .MeasureString(PTEXT(3), FONTAP)
-            If YYY > ZZZ.Width Then
-                WWW = .MeasureString(PTEXT(10), FONTAP)
-                LINE3 = WWW.Width + 12
+            size = .MeasureString("背面土と壁体丸太面との摩擦角   ", FONTAP)
+            LINE1 = size.Width
+            size = .MeasureString("ｑ ＝ ", FONTAP)
+            LINE2 = size.Width
+            size = .MeasureString(PTEXT(10), FONTAP)
+            F = size.Width
+            size = .MeasureString(PTEXT(3), FONTAP)
+            If F > size.Width Then
+                size = .MeasureString(PTEXT(10), FONTAP)
+                LINE3 = size.Width + 12
             Else
-                XXX = .MeasureString(PTEXT(3), FONTAP)
-                LINE3 = XXX.Width + 12
+                size = .MeasureString(PTEXT(3), FONTAP)
+                LINE3 = size.Width + 12
             End If
-            XXX = .MeasureString(BSE2, FONTAP)
-            LINE4 = XXX.Width
+            size = .MeasureString(BSE2, FONTAP)
+            LINE4 = size.Width
             .DrawString("背面土の粘着力", FONTAP, Brushes.Black, X5, Y5)
             .DrawString("Ｃ ＝ ", FONTAP, Brushes.Black, X5 + LINE1 + LINE2, Y5, stringFormat02)
             .DrawString(PTEXT(14), FONTAP, Brushes.Black, X5 + LINE1 + LINE2 + LINE3, Y5, stringFormat02)
@@ -184,15 +184,15 @@ Partial Public Class GOPRI
 
             '土圧力
             .DrawString("土圧力", FONTAP, Brushes.Black, 116, Y5 + 56)
-            XXX = .MeasureString("　Ｐγh", FONTAP)
-            LINE1 = XXX.Width
+            size = .MeasureString("　Ｐγh", FONTAP)
+            LINE1 = size.Width
             .DrawString("Ｐｃ", FONTAP, Brushes.Black, X5 + LINE1, Y5 + 56, stringFormat02)
             ' The full-width space after "Ｃ" leaves room for the square-root sign drawn below.
             .DrawString("＝ －２Ｃ　ＫA ・Ｈ", FONTAP, Brushes.Black, X5 + LINE1, Y5 + 56)
-            XXX = .MeasureString("＝ －２Ｃ ", FONTAP)
-            LINE2 = XXX.Width
-            XXX = .MeasureString("ＫA  ", FONTAP)
-            LINE3 = XXX.Width
+            size = .MeasureString("＝ －２Ｃ ", FONTAP)
+            LINE2 = size.Width
+            size = .MeasureString("ＫA  ", FONTAP)
+            LINE3 = size.Width
             ' These three lines draw a square-root sign over "ＫA": a short tick, a rising stroke,
             ' and an overbar LINE3 wide.
             X6 = X5 + LINE1 + LINE2
@@ -203,10 +203,10 @@ Partial Public Class GOPRI
             .DrawString("＝ -2 × " & PTEXT(14) & " ×   " & PR(301) & " ×" & PTEXT(0), FONTAP, Brushes.Black, X5 + LINE1, Y5 + 76)
             ' This must match the start of the string above up to the "×", so that the root sign
             ' starts right before PR(301).
-            XXX = .MeasureString("＝ -2 × " & PTEXT(14) & " ×", FONTAP)
-            LINE2 = XXX.Width
-            XXX = .MeasureString(PR(301) & "  ", FONTAP)
-            LINE3 = XXX.Width
+            size = .MeasureString("＝ -2 × " & PTEXT(14) & " ×", FONTAP)
+            LINE2 = size.Width
+            size = .MeasureString(PR(301) & "  ", FONTAP)
+            LINE3 = size.Width
             X6 = X5 + LINE1 + LINE2
             .DrawLine(Pens.Black, X6, Y5 + 87, X6 + 4, Y5 + 90)
             .DrawLine(Pens.Black, X6 + 4, Y5 + 90, X6 + 8, Y5 + 74)
