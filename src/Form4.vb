@@ -68,16 +68,12 @@ Public Class Form4
         TextBox12.Text = Format(D(161), "###,##0.000")
         ' Species codes are stored 1-based (1..6, one per list item), while SelectedIndex is
         ' 0-based. A stored 0 gives -1, which leaves the list with nothing selected.
-        I1 = D(130) - 1
-        I2 = D(133) - 1
-        I3 = D(136) - 1
-        I4 = D(139) - 1
         ' Only SelectedIndex is set here and read back on save. The check marks of the
         ' CheckedListBox are never consulted.
-        CheckedListBox1.SelectedIndex = I1
-        CheckedListBox2.SelectedIndex = I2
-        CheckedListBox3.SelectedIndex = I3
-        CheckedListBox4.SelectedIndex = I4
+        CheckedListBox1.SelectedIndex = D(130) - 1
+        CheckedListBox2.SelectedIndex = D(133) - 1
+        CheckedListBox3.SelectedIndex = D(136) - 1
+        CheckedListBox4.SelectedIndex = D(139) - 1
         If KYODO = 1 Then
             RadioButton1.Checked = True
         Else

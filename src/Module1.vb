@@ -17,7 +17,7 @@ Module Module1
     Public DAT1, DAT2, TBNO, HDAT1, HDAT2 As String
     Public GRAPPATH, GRAPPATH1, GRAPPATH2, GRAPPATH3 As String
     Public H1, Q, QT1, FAI, BETA, DELTA, COS1, COS2, COS3, SIN1, SIN2 As Double
-    Public I, I1, I2, I3, I4, J, J1, J2, J3, J4, J5, J6, J7, J8, J9 As Integer
+    Public I, I1, J, J1, J2, J3, J4, J5, J6, J7, J8, J9 As Integer
     Public K1, K2, K3, L1, L2, L3, A1, A2, A3, A4 As Double
     Public X1, Y1, Y2, X4, X5, X6, Y5 As Single
     Public LINE1, LINE2, LINE3, LINE4, LINE5, LINE6, LINE7, LINE8 As Single
