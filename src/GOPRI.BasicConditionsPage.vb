@@ -11,14 +11,14 @@ Partial Public Class GOPRI
         PNO = PNO + 1
         Call PrintArea(e.Graphics)      '罫線位置設定
         Call GridLine(e.Graphics)       '罫線書き込み
-        Call DateTime(e.Graphics)       '作成年月日書き込み
+        Call PageDate(e.Graphics)       '作成年月日書き込み
         Call PageNumber(e.Graphics)     'ページ番号書き込み
         Call PageFooter(e.Graphics)     'フッター書き込み
         'タイトル書込み
         With e.Graphics
             Call PrintArea(e.Graphics)      '罫線位置設定
             Call GridLine(e.Graphics)       '罫線書き込み
-            Call DateTime(e.Graphics)       '作成年月日書き込み
+            Call PageDate(e.Graphics)       '作成年月日書き込み
             Call PageNumber(e.Graphics)     'ページ番号書き込み
             Call PageFooter(e.Graphics)     'フッター書き込み
             ' Str puts a leading space before a non-negative number. This page number is drawn at

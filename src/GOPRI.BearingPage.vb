@@ -14,7 +14,7 @@ Partial Public Class GOPRI
         PNO += 1        '頁番号 = PNO
         Call PrintArea(e.Graphics)          '用紙設定
         Call GridLine(e.Graphics)           '罫線
-        Call DateTime(e.Graphics)           '日付
+        Call PageDate(e.Graphics)           '日付
         Call PageNumber(e.Graphics)         ' 頁
         Call PageFooter(e.Graphics)         '頁下部
 

@@ -12,7 +12,7 @@ Partial Public Class GOPRI
         PNO = PNO + 1
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)
-        Call DateTime(e.Graphics)
+        Call PageDate(e.Graphics)
         Call PageNumber(e.Graphics)
         Call PageFooter(e.Graphics)
 

@@ -8,7 +8,7 @@ Partial Public Class GOPRI
 
         PrintArea(e.Graphics)
         GridLine(e.Graphics)
-        DateTime(e.Graphics)
+        PageDate(e.Graphics)
         PageNumber(e.Graphics)
         PageFooter(e.Graphics)
 

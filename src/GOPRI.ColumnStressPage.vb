@@ -12,7 +12,7 @@ Partial Public Class GOPRI
         ' プリンタの描画面を取得
         PrintArea(e.Graphics)
         GridLine(e.Graphics)
-        DateTime(e.Graphics)
+        PageDate(e.Graphics)
         PageNumber(e.Graphics)
         PageFooter(e.Graphics)
         With e.Graphics

@@ -17,7 +17,7 @@ Partial Public Class GOPRI
         ' The frame, grid, date, number and footer are drawn first, so the report text is drawn
         ' over them.
         GridLine(e.Graphics)
-        DateTime(e.Graphics)
+        PageDate(e.Graphics)
         PageNumber(e.Graphics)
         PageFooter(e.Graphics)
 
@@ -191,7 +191,7 @@ Partial Public Class GOPRI
         'サブルーチンへ
         PrintArea(e.Graphics)
         GridLine(e.Graphics)
-        DateTime(e.Graphics)
+        PageDate(e.Graphics)
         PageNumber(e.Graphics)
         PageFooter(e.Graphics)
 

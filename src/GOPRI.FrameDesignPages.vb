@@ -22,7 +22,7 @@ Partial Public Class GOPRI
             PNO += 1
             PrintArea(e.Graphics) '用紙サイズを描く
             GridLine(e.Graphics) '罫線を描く
-            DateTime(e.Graphics) '日付け時間を描く
+            PageDate(e.Graphics) '日付け時間を描く
             PageNumber(e.Graphics) 'ページナンバーを描く
             PageFooter(e.Graphics) 'ページやフッターを描く
 
@@ -140,7 +140,7 @@ Partial Public Class GOPRI
             PNO += 1
             PrintArea(e.Graphics) '用紙サイズを描く
             GridLine(e.Graphics) '罫線を描く
-            DateTime(e.Graphics) '日付け時間を描く
+            PageDate(e.Graphics) '日付け時間を描く
             PageNumber(e.Graphics) 'ページナンバーを描く
             PageFooter(e.Graphics) 'ページやフッターを描く
 

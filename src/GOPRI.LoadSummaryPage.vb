@@ -8,7 +8,7 @@ Partial Public Class GOPRI
 
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)
-        Call DateTime(e.Graphics)
+        Call PageDate(e.Graphics)
         Call PageNumber(e.Graphics)
         Call PageFooter(e.Graphics)
 

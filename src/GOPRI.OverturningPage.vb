@@ -8,7 +8,7 @@ Partial Public Class GOPRI
         PNO = PNO + 1
         Call PrintArea(e.Graphics)       '用紙枠の作成
         Call GridLine(e.Graphics) '底線の印刷
-        Call DateTime(e.Graphics) '日時の印刷
+        Call PageDate(e.Graphics) '日時の印刷
         Call PageNumber(e.Graphics) 'ページ番号の印刷
 
         Call PageFooter(e.Graphics)    '左下の説明の印刷

@@ -17,7 +17,7 @@ Partial Public Class GOPRI
         Call PrintArea(e.Graphics) ' 印刷範囲
         Call GridLine(e.Graphics) ' タイトルグリッド
 
-        Call DateTime(e.Graphics)
+        Call PageDate(e.Graphics)
 
         Call PageNumber(e.Graphics)
         Call PageFooter(e.Graphics) ' Ｅ・Ｎ・Ｄ

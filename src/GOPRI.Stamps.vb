@@ -288,7 +288,7 @@ Partial Public Class GOPRI
     '//     MeasureString 文字列を描画した時の文字数とサイズを返す.
     '//         .Width { .Height }
     '////////////////////////////////////////////////////////////////////////////////////
-    Private Sub DateTime(ByVal DT As Graphics)
+    Private Sub PageDate(ByVal DT As Graphics)
 
         Dim TIME As String                   '' DAT 文字列で操作した時の格納場所
         Dim POSITION1() As Integer           '' 表示位置
@@ -452,7 +452,7 @@ Partial Public Class GOPRI
 
         With PN
             ' Ten slots, 0 to 9, give each corner its own pair, in the same layout as POSITION1 in
-            ' DateTime.
+            ' PageDate.
             ReDim POSITION2(9)
             If CheckBoxBS.Checked = True Then            '' チェックが入っている場合の処理
                 ' The offsets apply only while CheckBoxBS is checked. CInt rounds halves to even.

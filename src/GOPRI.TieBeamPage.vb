@@ -11,7 +11,7 @@ Partial Public Class GOPRI
 		PNO = PNO + 1
 		Call PrintArea(e.Graphics)
 		Call GridLine(e.Graphics)
-		Call DateTime(e.Graphics)
+		Call PageDate(e.Graphics)
 		Call PageNumber(e.Graphics)
 		Call PageFooter(e.Graphics)
 		e.Graphics.DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)

@@ -18,7 +18,7 @@ Partial Public Class GOPRI
         'グリッドを表示
         GridLine(e.Graphics)
         '右上 年月日を表示
-        DateTime(e.Graphics)
+        PageDate(e.Graphics)
         'ページナンバー
         PageNumber(e.Graphics)
         'ページフッダー

@@ -17,7 +17,7 @@ Partial Public Class GOPRI
         ' of them.
         Call PrintArea(e.Graphics)   '罫線印刷サブルーチンコール
         Call GridLine(e.Graphics)    '方眼紙印刷サブルーチンコール
-        Call DateTime(e.Graphics)    '日付プリントサブルーチンコール
+        Call PageDate(e.Graphics)    '日付プリントサブルーチンコール
         Call PageNumber(e.Graphics)  '頁番号印刷サブルーチンコール
         Call PageFooter(e.Graphics)  '頁数印刷サブルーチンコール
         With e.Graphics
